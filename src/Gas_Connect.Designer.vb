@@ -1,0 +1,323 @@
+Imports System.Runtime.InteropServices
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<ToolboxBitmap(GetType(Gas_Connect), "Gas_Connect.ToolboxBitmap"), ProgId("SYBEREN380.Gas_Connect")> Partial Class Gas_Connect
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		IsInitializing = True
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+		IsInitializing = False
+	End Sub
+	'UserControl overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			UserControl_Terminate()
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+	Friend WithEvents _cmdMain_3 As System.Windows.Forms.Button
+	Friend WithEvents _cboOption_0 As System.Windows.Forms.ComboBox
+	Friend WithEvents tmrUpdate As System.Windows.Forms.Timer
+	Friend WithEvents _cboOption_3 As System.Windows.Forms.ComboBox
+	Friend WithEvents _cboOption_1 As System.Windows.Forms.ComboBox
+	Friend WithEvents _cboOption_2 As System.Windows.Forms.ComboBox
+	Friend WithEvents _cmdMain_1 As System.Windows.Forms.Button
+	Friend WithEvents _cmdMain_2 As System.Windows.Forms.Button
+	Friend WithEvents _cmdMain_0 As System.Windows.Forms.Button
+	Friend WithEvents _lblOption_0 As System.Windows.Forms.Label
+	Friend WithEvents _lblOptionConn_1 As System.Windows.Forms.Label
+	Friend WithEvents _lblOptionConn_0 As System.Windows.Forms.Label
+	Friend WithEvents _lblOption_3 As System.Windows.Forms.Label
+	Friend WithEvents _lblOption_1 As System.Windows.Forms.Label
+	Friend WithEvents _lblOption_2 As System.Windows.Forms.Label
+	Friend WithEvents fraMain As System.Windows.Forms.GroupBox
+    Friend WithEvents cboOption As Microsoft.VisualBasic.Compatibility.VB6.ComboBoxArray
+    Friend WithEvents cmdMain As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+    Friend WithEvents lblOption As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Friend WithEvents lblOptionConn As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container()
+		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
+		Me._cmdMain_3 = New System.Windows.Forms.Button
+		Me._cmdMain_1 = New System.Windows.Forms.Button
+		Me._cmdMain_2 = New System.Windows.Forms.Button
+		Me._cmdMain_0 = New System.Windows.Forms.Button
+		Me.fraMain = New System.Windows.Forms.GroupBox
+		Me._cboOption_0 = New System.Windows.Forms.ComboBox
+		Me._cboOption_3 = New System.Windows.Forms.ComboBox
+		Me._cboOption_1 = New System.Windows.Forms.ComboBox
+		Me._cboOption_2 = New System.Windows.Forms.ComboBox
+		Me._lblOption_0 = New System.Windows.Forms.Label
+		Me._lblOptionConn_1 = New System.Windows.Forms.Label
+		Me._lblOptionConn_0 = New System.Windows.Forms.Label
+		Me._lblOption_3 = New System.Windows.Forms.Label
+		Me._lblOption_1 = New System.Windows.Forms.Label
+		Me._lblOption_2 = New System.Windows.Forms.Label
+		Me.tmrUpdate = New System.Windows.Forms.Timer(components)
+		Me.cboOption = New Microsoft.VisualBasic.Compatibility.VB6.ComboBoxArray(components)
+		Me.cmdMain = New Microsoft.VisualBasic.Compatibility.VB6.ButtonArray(components)
+		Me.lblOption = New Microsoft.VisualBasic.Compatibility.VB6.LabelArray(components)
+		Me.lblOptionConn = New Microsoft.VisualBasic.Compatibility.VB6.LabelArray(components)
+		Me.fraMain.SuspendLayout()
+		CType(Me.cboOption, System.ComponentModel.ISupportInitialize).BeginInit()
+		CType(Me.cmdMain, System.ComponentModel.ISupportInitialize).BeginInit()
+		CType(Me.lblOption, System.ComponentModel.ISupportInitialize).BeginInit()
+		CType(Me.lblOptionConn, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.SuspendLayout()
+		' 
+		'_cmdMain_3
+		' 
+		Me._cmdMain_3.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdMain_3.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdMain_3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdMain.SetIndex(Me._cmdMain_3, CType(3, Short))
+		Me._cmdMain_3.Location = New System.Drawing.Point(352, 48)
+		Me._cmdMain_3.Name = "_cmdMain_3"
+		Me._cmdMain_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdMain_3.Size = New System.Drawing.Size(97, 25)
+		Me._cmdMain_3.TabIndex = 14
+		Me._cmdMain_3.Text = "Report"
+		Me.ToolTip1.SetToolTip(Me._cmdMain_3, "Open results table")
+		Me._cmdMain_3.UseVisualStyleBackColor = False
+		' 
+		'_cmdMain_1
+		' 
+		Me._cmdMain_1.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdMain_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdMain_1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdMain.SetIndex(Me._cmdMain_1, CType(1, Short))
+		Me._cmdMain_1.Location = New System.Drawing.Point(352, 80)
+		Me._cmdMain_1.Name = "_cmdMain_1"
+		Me._cmdMain_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdMain_1.Size = New System.Drawing.Size(97, 25)
+		Me._cmdMain_1.TabIndex = 3
+		Me._cmdMain_1.Text = "Results"
+		Me.ToolTip1.SetToolTip(Me._cmdMain_1, "Open results table")
+		Me._cmdMain_1.UseVisualStyleBackColor = False
+		' 
+		'_cmdMain_2
+		' 
+		Me._cmdMain_2.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdMain_2.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdMain_2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdMain.SetIndex(Me._cmdMain_2, CType(2, Short))
+		Me._cmdMain_2.Location = New System.Drawing.Point(352, 112)
+		Me._cmdMain_2.Name = "_cmdMain_2"
+		Me._cmdMain_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdMain_2.Size = New System.Drawing.Size(97, 25)
+		Me._cmdMain_2.TabIndex = 2
+		Me._cmdMain_2.Text = "Help"
+		Me.ToolTip1.SetToolTip(Me._cmdMain_2, "Show help page")
+		Me._cmdMain_2.UseVisualStyleBackColor = False
+		' 
+		'_cmdMain_0
+		' 
+		Me._cmdMain_0.BackColor = System.Drawing.SystemColors.Control
+		Me._cmdMain_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cmdMain_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdMain.SetIndex(Me._cmdMain_0, CType(0, Short))
+		Me._cmdMain_0.Location = New System.Drawing.Point(352, 16)
+		Me._cmdMain_0.Name = "_cmdMain_0"
+		Me._cmdMain_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cmdMain_0.Size = New System.Drawing.Size(97, 25)
+		Me._cmdMain_0.TabIndex = 1
+		Me._cmdMain_0.Text = "Specify"
+		Me.ToolTip1.SetToolTip(Me._cmdMain_0, "Open variable specification table")
+		Me._cmdMain_0.UseVisualStyleBackColor = False
+		' 
+		'fraMain
+		' 
+		Me.fraMain.BackColor = System.Drawing.SystemColors.Control
+		Me.fraMain.Controls.Add(Me._cmdMain_3)
+		Me.fraMain.Controls.Add(Me._cboOption_0)
+		Me.fraMain.Controls.Add(Me._cboOption_3)
+		Me.fraMain.Controls.Add(Me._cboOption_1)
+		Me.fraMain.Controls.Add(Me._cboOption_2)
+		Me.fraMain.Controls.Add(Me._cmdMain_1)
+		Me.fraMain.Controls.Add(Me._cmdMain_2)
+		Me.fraMain.Controls.Add(Me._cmdMain_0)
+		Me.fraMain.Controls.Add(Me._lblOption_0)
+		Me.fraMain.Controls.Add(Me._lblOptionConn_1)
+		Me.fraMain.Controls.Add(Me._lblOptionConn_0)
+		Me.fraMain.Controls.Add(Me._lblOption_3)
+		Me.fraMain.Controls.Add(Me._lblOption_1)
+		Me.fraMain.Controls.Add(Me._lblOption_2)
+		Me.fraMain.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.fraMain.Location = New System.Drawing.Point(6, 0)
+		Me.fraMain.Margin = New System.Windows.Forms.Padding(0)
+		Me.fraMain.Name = "fraMain"
+		Me.fraMain.Padding = New System.Windows.Forms.Padding(0)
+		Me.fraMain.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.fraMain.Size = New System.Drawing.Size(457, 145)
+		Me.fraMain.TabIndex = 0
+		Me.fraMain.TabStop = False
+		' 
+		'_cboOption_0
+		' 
+		Me._cboOption_0.BackColor = System.Drawing.SystemColors.Window
+		Me._cboOption_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cboOption_0.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me._cboOption_0.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.cboOption.SetIndex(Me._cboOption_0, CType(0, Short))
+		Me._cboOption_0.Location = New System.Drawing.Point(176, 16)
+		Me._cboOption_0.Name = "_cboOption_0"
+		Me._cboOption_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cboOption_0.Size = New System.Drawing.Size(169, 21)
+		Me._cboOption_0.TabIndex = 12
+		Me._cboOption_0.TabStop = False
+		Me._cboOption_0.Tag = "Source_Unit_Type"
+		' 
+		'_cboOption_3
+		' 
+		Me._cboOption_3.BackColor = System.Drawing.SystemColors.Window
+		Me._cboOption_3.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cboOption_3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me._cboOption_3.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.cboOption.SetIndex(Me._cboOption_3, CType(3, Short))
+		Me._cboOption_3.Location = New System.Drawing.Point(176, 88)
+		Me._cboOption_3.Name = "_cboOption_3"
+		Me._cboOption_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cboOption_3.Size = New System.Drawing.Size(65, 21)
+		Me._cboOption_3.TabIndex = 8
+		Me._cboOption_3.TabStop = False
+		Me._cboOption_3.Tag = "Apply_Flow_Multiply"
+		' 
+		'_cboOption_1
+		' 
+		Me._cboOption_1.BackColor = System.Drawing.SystemColors.Window
+		Me._cboOption_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cboOption_1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me._cboOption_1.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.cboOption.SetIndex(Me._cboOption_1, CType(1, Short))
+		Me._cboOption_1.Location = New System.Drawing.Point(176, 40)
+		Me._cboOption_1.Name = "_cboOption_1"
+		Me._cboOption_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cboOption_1.Size = New System.Drawing.Size(169, 21)
+		Me._cboOption_1.TabIndex = 6
+		Me._cboOption_1.TabStop = False
+		Me._cboOption_1.Tag = "Destination_Unit_Type"
+		' 
+		'_cboOption_2
+		' 
+		Me._cboOption_2.BackColor = System.Drawing.SystemColors.Window
+		Me._cboOption_2.Cursor = System.Windows.Forms.Cursors.Default
+		Me._cboOption_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me._cboOption_2.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.cboOption.SetIndex(Me._cboOption_2, CType(2, Short))
+		Me._cboOption_2.Location = New System.Drawing.Point(176, 64)
+		Me._cboOption_2.Name = "_cboOption_2"
+		Me._cboOption_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._cboOption_2.Size = New System.Drawing.Size(65, 21)
+		Me._cboOption_2.TabIndex = 4
+		Me._cboOption_2.TabStop = False
+		Me._cboOption_2.Tag = "Apply_Pressure_Change"
+		' 
+		'_lblOption_0
+		' 
+		Me._lblOption_0.BackColor = System.Drawing.SystemColors.Control
+		Me._lblOption_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lblOption_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblOption.SetIndex(Me._lblOption_0, CType(0, Short))
+		Me._lblOption_0.Location = New System.Drawing.Point(8, 18)
+		Me._lblOption_0.Name = "_lblOption_0"
+		Me._lblOption_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lblOption_0.Size = New System.Drawing.Size(162, 17)
+		Me._lblOption_0.TabIndex = 13
+		Me._lblOption_0.Text = "Source Model Flow Type"
+		' 
+		'_lblOptionConn_1
+		' 
+		Me._lblOptionConn_1.BackColor = System.Drawing.SystemColors.Control
+		Me._lblOptionConn_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lblOptionConn_1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblOptionConn.SetIndex(Me._lblOptionConn_1, CType(1, Short))
+		Me._lblOptionConn_1.Location = New System.Drawing.Point(176, 42)
+		Me._lblOptionConn_1.Name = "_lblOptionConn_1"
+		Me._lblOptionConn_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lblOptionConn_1.Size = New System.Drawing.Size(169, 17)
+		Me._lblOptionConn_1.TabIndex = 11
+		Me._lblOptionConn_1.Text = "Unconnected"
+		' 
+		'_lblOptionConn_0
+		' 
+		Me._lblOptionConn_0.BackColor = System.Drawing.SystemColors.Control
+		Me._lblOptionConn_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lblOptionConn_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblOptionConn.SetIndex(Me._lblOptionConn_0, CType(0, Short))
+		Me._lblOptionConn_0.Location = New System.Drawing.Point(176, 18)
+		Me._lblOptionConn_0.Name = "_lblOptionConn_0"
+		Me._lblOptionConn_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lblOptionConn_0.Size = New System.Drawing.Size(161, 17)
+		Me._lblOptionConn_0.TabIndex = 10
+		Me._lblOptionConn_0.Text = "Unconnected"
+		' 
+		'_lblOption_3
+		' 
+		Me._lblOption_3.BackColor = System.Drawing.SystemColors.Control
+		Me._lblOption_3.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lblOption_3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblOption.SetIndex(Me._lblOption_3, CType(3, Short))
+		Me._lblOption_3.Location = New System.Drawing.Point(8, 90)
+		Me._lblOption_3.Name = "_lblOption_3"
+		Me._lblOption_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lblOption_3.Size = New System.Drawing.Size(172, 17)
+		Me._lblOption_3.TabIndex = 9
+		Me._lblOption_3.Text = "Multiply Outlet Flowrate"
+		' 
+		'_lblOption_1
+		' 
+		Me._lblOption_1.BackColor = System.Drawing.SystemColors.Control
+		Me._lblOption_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lblOption_1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblOption.SetIndex(Me._lblOption_1, CType(1, Short))
+		Me._lblOption_1.Location = New System.Drawing.Point(8, 42)
+		Me._lblOption_1.Name = "_lblOption_1"
+		Me._lblOption_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lblOption_1.Size = New System.Drawing.Size(172, 17)
+		Me._lblOption_1.TabIndex = 7
+		Me._lblOption_1.Text = "Destination Model Flow Type"
+		' 
+		'_lblOption_2
+		' 
+		Me._lblOption_2.BackColor = System.Drawing.SystemColors.Control
+		Me._lblOption_2.Cursor = System.Windows.Forms.Cursors.Default
+		Me._lblOption_2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblOption.SetIndex(Me._lblOption_2, CType(2, Short))
+		Me._lblOption_2.Location = New System.Drawing.Point(8, 66)
+		Me._lblOption_2.Name = "_lblOption_2"
+		Me._lblOption_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._lblOption_2.Size = New System.Drawing.Size(172, 17)
+		Me._lblOption_2.TabIndex = 5
+		Me._lblOption_2.Text = "Apply Overall Pressure Drop"
+		' 
+		'tmrUpdate
+		' 
+		Me.tmrUpdate.Interval = 1000
+		' 
+		'Gas_Connect
+		' 
+		Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0F, 13.0F)
+		Me.Controls.Add(Me.fraMain)
+		Me.Name = "Gas_Connect"
+		Me.Size = New System.Drawing.Size(469, 151)
+		Me.fraMain.ResumeLayout(False)
+		CType(Me.cboOption, System.ComponentModel.ISupportInitialize).EndInit()
+		CType(Me.cmdMain, System.ComponentModel.ISupportInitialize).EndInit()
+		CType(Me.lblOption, System.ComponentModel.ISupportInitialize).EndInit()
+		CType(Me.lblOptionConn, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.ResumeLayout(False)
+
+	End Sub
+#End Region 
+End Class

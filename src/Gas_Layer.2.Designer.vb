@@ -1,0 +1,52 @@
+Partial Class Gas_Layer
+    Inherits UserControlBase
+
+    Friend WithEvents _cboOption_16 As ComboBox
+    Friend WithEvents _cboOption_15 As ComboBox
+    Friend WithEvents _cboOption_13 As ComboBox
+    Friend WithEvents _cboOption_18 As ComboBox
+    Friend WithEvents _cboOption_19 As ComboBox
+    Friend WithEvents _lblOption_14 As Label
+    Friend WithEvents _lblOption_17 As Label
+    Friend WithEvents _lblOption_16 As Label
+    Friend WithEvents _lblOption_15 As Label
+    Friend WithEvents _lblOption_13 As Label
+    Friend WithEvents _lblOption_18 As Label
+    Friend WithEvents _lblOption_19 As Label
+    Friend WithEvents _fraTab_4 As GroupBox
+    Friend WithEvents _stbOption_TabPage4 As TabPage
+    Friend WithEvents _cboOption_20 As ComboBox
+    Friend WithEvents _cboOption_23 As ComboBox
+    Friend WithEvents _cboOption_24 As ComboBox
+    Friend WithEvents _txtOption_25 As TextBox
+    Friend WithEvents _cboOption_21 As ComboBox
+    Friend WithEvents _cboOption_37 As ComboBox
+    Friend WithEvents _txtOption_22 As TextBox
+    Friend WithEvents _cboOption_26 As ComboBox
+    Friend WithEvents _cboOption_27 As ComboBox
+    Friend WithEvents _lblOption_20 As Label
+    Friend WithEvents _lblOption_23 As Label
+    Friend WithEvents _lblOption_24 As Label
+    Friend WithEvents _lblOption_25 As Label
+    Friend WithEvents _lblOption_21 As Label
+    Friend WithEvents _lblOption_37 As Label
+    Friend WithEvents _lblOption_22 As Label
+    Friend WithEvents _lblOption_27 As Label
+    Friend WithEvents _lblOption_26 As Label
+    Friend WithEvents _fraTab_5 As GroupBox
+    Friend WithEvents _stbOption_TabPage5 As TabPage
+    Friend WithEvents lstProc As ListBox
+    Friend WithEvents lblProc As Label
+    Friend WithEvents _fraTab_6 As GroupBox
+    Friend WithEvents _stbOption_TabPage6 As TabPage
+    Friend WithEvents stbOption As TabControl
+    Friend WithEvents fraMain As GroupBox
+    Friend WithEvents cboOption As Microsoft.VisualBasic.Compatibility.VB6.ComboBoxArray
+    Friend WithEvents cmdButtons As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+    Friend WithEvents fraOption As Microsoft.VisualBasic.Compatibility.VB6.GroupBoxArray
+    Friend WithEvents fraTab As Microsoft.VisualBasic.Compatibility.VB6.GroupBoxArray
+    Friend WithEvents lblOption As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Friend WithEvents txtOption As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+    Friend WithEvents _cboOption_36 As ComboBox
+    Friend WithEvents _lblOption_36 As Label
+End Class

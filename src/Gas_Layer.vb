@@ -1,0 +1,33 @@
+#Region "Imports statements"
+
+Imports Infragistics.Win.UltraWinGrid
+Imports Infragistics.Win.UltraWinDataSource
+
+#End Region
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<System.Drawing.ToolboxBitmap(GetType(Gas_Layer), "Gas_Layer.ToolboxBitmap")> _
+<System.Runtime.InteropServices.ProgId("SYBEREN380.Gas_Layer")> _
+Partial Public Class Gas_Layer
+    Inherits UserControlBase
+
+    'Required by the Windows Form Designer
+
+    Public ToolTip1 As ToolTip
+
+#Region "Private Variables"
+
+    Public cdgMainOpen As OpenFileDialog
+    Public cdgMainSave As SaveFileDialog
+    Public cdgMainFont As FontDialog
+    Public cdgMainColor As ColorDialog
+    Public cdgMainPrint As PrintDialog
+    Const strHelpFile As String = "adsref"
+    ''' <summary>
+    ''' FixedLengthString keeps a set length, padding shorter values with spaces and cutting longer
+    ''' ones, so code that reads strPhase may need to trim it first.
+    ''' </summary>
+    Dim lLastID As Integer
+
+#End Region
+End Class
