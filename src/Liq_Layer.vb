@@ -10,7 +10,7 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 <System.Drawing.ToolboxBitmap(GetType(Liq_Layer), "Liq_Layer.ToolboxBitmap")>
 <System.Runtime.InteropServices.ProgId("SYBEREN380.Liq_Layer")>
 Partial Public Class Liq_Layer
-    Inherits ADSIMShared.UserControlBase
+    Inherits UserControlBase
 
     Private Const strHelpFile As String = "adsref"
 
