@@ -172,6 +172,38 @@ Partial Public Class Gas_Layer
         nIndex = stbOption.SelectedIndex
     End Sub
 
+    Private Sub UpdateProcList()
+        'Update the list of procedures that can be specified
+
+        Try
+            ' Each option in use whose choice is a procedure needs its user routine.
+            With lstProc
+                .Items.Clear()
+
+                If cboOption(3).Enabled And cboOption(3).Text Like "*procedure*" Then .Items.Add("pUser_g_Dispersion")
+                If cboOption(6).Text Like "*procedure*" Then .Items.Add("pUser_g_Kinetic")
+                If cboOption(8).Enabled And cboOption(8).Text Like "*procedure*" Then .Items.Add("pUser_g_MTC")
+                If cboOption(11).Text Like "*procedure*" Then
+                    If cboOption(5).Text Like "solid" Then
+                        .Items.Add("pUser_g_Isotherm_C")
+                    Else
+                        .Items.Add("pUser_g_Isotherm_W")
+                    End If
+                End If
+                If cboOption(15).Enabled And cboOption(15).Text Like "*procedure*" Then .Items.Add("pUser_g_DH")
+                If cboOption(16).Enabled And cboOption(16).Text Like "*procedure*" Then .Items.Add("pUser_g_HTC")
+                If cboOption(17).Enabled And cboOption(17).Text Like "*procedure*" Then .Items.Add("pUser_g_Kg")
+                If cboOption(19).Enabled And cboOption(19).Text Like "*procedure*" Then .Items.Add("pUser_g_Hw")
+                If cboOption(21).Enabled And cboOption(21).Text Like "*procedure*" Then .Items.Add("pUser_g_Reaction")
+                If cboOption(24).Enabled And cboOption(24).Text Like "*procedure*" Then .Items.Add("pUser_g_Catalytic")
+            End With
+
+        Catch
+            DisplayError("UpdateProcList")
+        End Try
+
+    End Sub
+
     Private Sub txtOption_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtOption.Enter
         Dim Index As Short = txtOption.GetIndex(eventSender)
 
