@@ -27,7 +27,7 @@ Protected Overrides Sub UserControl_Show()
 
     On Error GoTo ErrHandler
 
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
     Cursor = Cursors.WaitCursor
 
     LoadValues()

@@ -95,12 +95,12 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
             With stbMain.Items("NameLabel")
                 .Text = oObje.GetPath
-                .Width = CInt(VB6.TwipsToPixelsX(TextWidth(.Text) + TextWidth("W")))
+                .Width = CInt(TextWidth(.Text) + TextWidth("W"))
                 .ToolTipText = .Text
             End With
             With stbMain.Items("Type")
                 .Text = oObje.TypeName
-                .Width = CInt(VB6.TwipsToPixelsX(TextWidth(.Text) + TextWidth("W")))
+                .Width = CInt(TextWidth(.Text) + TextWidth("W"))
                 .ToolTipText = .Text
             End With
 

@@ -355,7 +355,7 @@ Option Compare Text
                     If .Tag Like "model*" And .Text Like "*delay*" Then
                         oValue = Flowsheet.Resolve(ControlContext.GetPath & "." & cboOption(1).Tag)
                         oValue.Value = "Delay"
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
                         LoadValues()
                         EnableControls()
                         UpdateStreams()
@@ -363,7 +363,7 @@ Option Compare Text
                     ' delay reloads them.
                     ElseIf .Tag Like "unit*" And .Text Like "delay" Then
                         oValue.Value = .Text
-                        Application.DoEvents()
+                        System.Windows.Forms.Application.DoEvents()
                         LoadValues()
                         EnableControls()
                         UpdateStreams()

@@ -67,7 +67,7 @@ ErrorHandler:
 			' "Cycle_Organizer_".
 			Do While Not CBool(Flowsheet.IsValidBlockName(Cyc_Org_Name))
 				Cyc_Org_Name = Cyc_Org_Name & "_"
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
             Loop
 			Flowsheet.AddBlock("Cycle_Organizer", Cyc_Org_Name)
 			

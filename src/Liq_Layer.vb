@@ -56,7 +56,7 @@ Partial Public Class Liq_Layer
         Try
             stbOption.SelectedIndex = 0
             ' DoEvents lets the switch to the first tab paint before the slow load starts.
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             'Set cursor to hourglass
             Me.Cursor = Cursors.WaitCursor
 
@@ -640,7 +640,7 @@ Partial Public Class Liq_Layer
                                         Case ADSIMShared.commands.ocafInterpolate
                                             'INTERPOLATE
                                             ControlContext.Application.Msg("Obtaining current values...")
-                                            Application.DoEvents()
+                                            System.Windows.Forms.Application.DoEvents()
 
                                             'UPGRADE_WARNING: Couldn't resolve default property of object objProp.Value. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                                             nOldNum = objProp.Value
@@ -705,7 +705,7 @@ Partial Public Class Liq_Layer
 
 
                                             ControlContext.Application.Msg("Interpolating new values...")
-                                            Application.DoEvents()
+                                            System.Windows.Forms.Application.DoEvents()
                                             'Interpolate new values
                                             If Not bTforNonIso Then
                                                 For i = 1 To nOldNum
@@ -964,7 +964,7 @@ Partial Public Class Liq_Layer
 
                                             'pin values and change nodal points
                                             ControlContext.Application.Msg("Changing nodes...")
-                                            Application.DoEvents()
+                                            System.Windows.Forms.Application.DoEvents()
                                             ' The node count is changed with incremental updates
                                             ' off. The interpolated values are written only after
                                             ' that change, once the new node set is in place.
@@ -973,7 +973,7 @@ Partial Public Class Liq_Layer
                                             objProp.Value = CShort(txtOption(index).Text)
                                             ControlContext.EnableIncrementalUpdate()
                                             ControlContext.Application.Msg("Writing back new values...")
-                                            Application.DoEvents()
+                                            System.Windows.Forms.Application.DoEvents()
 
                                             For i = 1 To nNewNum
                                                 If Not bTforNonIso Then

@@ -41,7 +41,7 @@ Imports Microsoft.VisualBasic.Compatibility
         End If
 
         Try
-            [Application].DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             Cursor = Cursors.WaitCursor  'Change mouse symbol
             ' Values must load before EnableControls, which reads the check states to decide what
             ' is enabled.
