@@ -85,7 +85,8 @@ Imports ADSIMShared
               If ((.InputBlockPort.Parent.GetPath Like path) And (Not inputMixerFixed)) Then
                 If (.OutputBlockPort.Parent.TypeName = "gas_interaction") Then
                   If Not (ControlContext.Model_Type.Value Like .OutputBlockPort.Parent.Model_Type.Value) Then ControlContext.Model_Type.Value = .OutputBlockPort.Parent.Model_Type.Value
-                  ' Runs again because Model_Type may just have changed.
+                  ' Reloads and runs again because Model_Type may just have changed.
+                  LoadValues()
                   EnableControls()
                   inputMixerFixed = True
                 End If
