@@ -838,6 +838,7 @@ Partial Public Class Liq_Layer
                                             End If
 
                                             For k = 1 To nComps
+                                                ReDim dDstL(nOldNum, 2)
                                                 For i = 1 To nOldNum
                                                     dDstL(i, 1) = i
                                                     dDstL(i, 2) = dSrcPartConc(i, k, 1)
@@ -876,6 +877,8 @@ Partial Public Class Liq_Layer
                                                     Next i
                                                 End If
 
+                                                ' CubicSpline takes every row as a point, so W and Cs get only nOldNum-1 rows.
+                                                ReDim dDstL(nOldNum - 1, 2)
                                                 For i = 1 To nOldNum - 1
                                                     dDstL(i, 1) = i
                                                     dDstL(i, 2) = dSrcTempLiq(i, k, 1)
