@@ -9,6 +9,13 @@ Partial Public Class Gas_Connect
 		End Get
 	End Property
 	
+	' The type name prefix of the blocks this form's streams join: a form for another phase's streams overrides it.
+	Protected Overridable ReadOnly Property PhaseIndex() As String
+		Get
+			PhaseIndex = sGasIndex
+		End Get
+	End Property
+	
 	
 	Protected Overrides Sub UserControl_Show() 'Handles MyBase.Show 	
 		If ControlContext Is Nothing Then Exit Sub
@@ -38,7 +45,7 @@ Partial Public Class Gas_Connect
 			If .InputConnected Then
 				
 				' Gas or Hierarchy; Dynamic_Inlet_Connect
-				If (.InputBlockPort.Parent.TypeName Like "gas_*" And Not (.InputBlockPort.Parent.TypeName Like Me.ControlContext.TypeName)) Or .InputBlockPort.Parent.TypeName Like "universal_block" Or .InputBlockPort.Parent.TypeName Like "dynamics_inlet_connect" Then
+				If (.InputBlockPort.Parent.TypeName Like PhaseIndex & "*" And Not (.InputBlockPort.Parent.TypeName Like Me.ControlContext.TypeName)) Or .InputBlockPort.Parent.TypeName Like "universal_block" Or .InputBlockPort.Parent.TypeName Like "dynamics_inlet_connect" Then
 					' Option Compare Text makes these Like tests case-insensitive. Only differing
 					' values are written back.
 					If Not .InputBlockPort.Parent.Model_Type.Value Like .Source_Unit_Type.Value Then _
@@ -58,13 +65,13 @@ Partial Public Class Gas_Connect
 					.Destination_Unit_Type.Value = "Hierarchy"
 					
 					If .InputConnected Then
-						If .InputBlockPort.Parent.TypeName Like "gas_*" Or .InputBlockPort.Parent.TypeName Like "universal_block" Or .InputBlockPort.Parent.TypeName Like "dynamics_inlet_connect" Then
+						If .InputBlockPort.Parent.TypeName Like PhaseIndex & "*" Or .InputBlockPort.Parent.TypeName Like "universal_block" Or .InputBlockPort.Parent.TypeName Like "dynamics_inlet_connect" Then
 							If Not .OutputBlockPort.Parent.Source_Unit_Type.Value Like .InputBlockPort.Parent.Model_Type.Value Then _
 							.OutputBlockPort.Parent.Source_Unit_Type.Value = .InputBlockPort.Parent.Model_Type.Value
 						End If
 					End If
 					
-				ElseIf .OutputBlockPort.Parent.TypeName Like "gas_*" Or .OutputBlockPort.Parent.TypeName Like "universal_block" Or .OutputBlockPort.Parent.TypeName Like "dynamics_outlet_connect" Then
+				ElseIf .OutputBlockPort.Parent.TypeName Like PhaseIndex & "*" Or .OutputBlockPort.Parent.TypeName Like "universal_block" Or .OutputBlockPort.Parent.TypeName Like "dynamics_outlet_connect" Then
 					
 					' Gas or Hierarchy
 					If Not .OutputBlockPort.Parent.Model_Type.Value Like .Destination_Unit_Type.Value Then _
@@ -84,9 +91,9 @@ Partial Public Class Gas_Connect
 					' The source type is locked when the upstream block sets it. If the upstream
 					' block is a connector of this type, it unlocks unless that connector is
 					' itself fed by a gas block.
-					cboOption(0).Enabled = Not (.InputBlockPort.Parent.TypeName Like "gas_*" Or .InputBlockPort.Parent.TypeName Like "dynamics_inlet_connect")
+					cboOption(0).Enabled = Not (.InputBlockPort.Parent.TypeName Like PhaseIndex & "*" Or .InputBlockPort.Parent.TypeName Like "dynamics_inlet_connect")
 					If Not cboOption(0).Enabled And (.InputBlockPort.Parent.TypeName Like Me.ControlContext.TypeName) Then
-						cboOption(0).Enabled = Not (.InputBlockPort.Parent.InputBlockPort.Parent.TypeName Like "gas_*")
+						cboOption(0).Enabled = Not (.InputBlockPort.Parent.InputBlockPort.Parent.TypeName Like PhaseIndex & "*")
 					End If
 				End If
 				cboOption(0).Visible = .InputConnected
@@ -95,7 +102,7 @@ Partial Public Class Gas_Connect
 				
 				' Destination_Unit_Type
 				If .OutputConnected Then
-					cboOption(1).Enabled = Not .OutputBlockPort.Parent.TypeName Like "gas_*" And Not .OutputBlockPort.Parent.TypeName Like Me.ControlContext.TypeName And Not .OutputBlockPort.Parent.TypeName Like "dynamics_outlet_connect"
+					cboOption(1).Enabled = Not .OutputBlockPort.Parent.TypeName Like PhaseIndex & "*" And Not .OutputBlockPort.Parent.TypeName Like Me.ControlContext.TypeName And Not .OutputBlockPort.Parent.TypeName Like "dynamics_outlet_connect"
 				End If
 				cboOption(1).Visible = .OutputConnected
 				lblOption(1).Enabled = cboOption(1).Enabled
