@@ -29,14 +29,12 @@ Namespace Global.ADSIMShared
         ''' </summary>
         Public Sub LoadValidValues(ByVal combo As ComboBox, ByVal variable As Object)
             Dim current As String = CStr(variable.Value)
-            Dim index As Integer = -1
             combo.Items.Clear()
             For Each validValue As Object In variable.ValidValues
-                If index < 0 AndAlso String.Equals(CStr(validValue), current, StringComparison.OrdinalIgnoreCase) Then
-                    index = combo.Items.Count
-                End If
                 combo.Items.Add(CStr(validValue))
             Next
+            ' Looked up once all are in, since a sorted combo places each item by its text.
+            Dim index As Integer = combo.FindStringExact(current)
             If index >= 0 Then
                 combo.SelectedIndex = index
             Else
