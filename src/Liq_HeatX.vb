@@ -51,7 +51,7 @@ Partial Public Class Liq_HeatX
 
 		Dim stream As Object
 		Dim ParentPath As String = ControlContext.GetPath
-		Dim ParentName As String = ControlContext.TypeName
+		Dim GotSource As Boolean, GotDestination As Boolean
 
 
 		' Streams are late-bound (Option Strict Off), so a missing member fails only at run time,
@@ -63,10 +63,10 @@ Partial Public Class Liq_HeatX
 				If .TypeName Like "liq_Material_Connection" Then
 
 
-					' Option Compare Text makes Like case-insensitive. A type name ending in
-					' "feed" updates the stream's source side, and one ending in "product" updates
-					' its destination side. Any other name changes nothing.
-					If ParentName Like "*feed" Then
+					' Option Compare Text makes Like case-insensitive. The first stream leaving this
+					' block and the first entering it get its model type, and the scan stops once
+					' both are set.
+					If Not GotSource Then
 
 						'connected to this block ?
 						If .InputConnected Then
@@ -79,14 +79,14 @@ Partial Public Class Liq_HeatX
 									.Source_Unit_Type.Value = ControlContext.Model_Type.Value
 								End If
 
-								'EXIT LOOP
-								Exit For
+								GotSource = True
 
 							End If
 
 						End If
 
-					ElseIf ParentName Like "*product" Then
+					End If
+					If Not GotDestination Then
 
 						If .OutputConnected Then
 							If .OutputBlockPort.Parent.GetPath Like ParentPath Then
@@ -95,12 +95,12 @@ Partial Public Class Liq_HeatX
 								If Not (.Destination_Unit_Type.Value Like ControlContext.Model_Type.Value) Then
 									.Destination_Unit_Type.Value = ControlContext.Model_Type.Value
 								End If
-								'EXIT LOOP
-								Exit For
+								GotDestination = True
 
 							End If
 						End If
 					End If
+					If GotSource And GotDestination Then Exit For
 				End If
 			End With
 		Next stream
