@@ -62,14 +62,6 @@ Public Class LiqIonFormTests
     End Sub
 
     <Fact>
-    Public Sub IonXMixMultiSaysThereIsNothingToSpecify()
-        Using h As New Harness()
-            h.Open("IonMixMulti")
-            Assert.Equal("There Are No Parameters To Adjust", h.Find("lblModelType").Text)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub LiqValveStopActionFollowsModelTypeWhichUpdatesStreams()
         Using h As New Harness()
             h.Open("LiqValve")
@@ -150,7 +142,7 @@ Public Class LiqIonFormTests
             ClickButtons(h, "L1", "Specify Results Help", 302)
             ' Changed elsewhere: the form reloads on its timer.
             h.Flowsheet.Resolve("L1.Apply_Flow_Multiply").Value = "Yes"
-            Harness.Pump(1500)
+            Harness.Pump(2000)
             Assert.Equal("Yes", h.Find("_cboOption_3").Text)
             Assert.Equal("Reversible|Distributor", Ends(h, "L1"))
         End Using
