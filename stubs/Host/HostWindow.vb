@@ -23,7 +23,15 @@ Public Class HostWindow
             Console.Error.WriteLine("usage: Host.exe <flowsheet file> [object path]")
             Environment.Exit(2)
         End If
-        System.Windows.Forms.Application.Run(Open(FlowsheetFile.Load(args(0)), If(args.Length > 1, args(1), "")))
+        Dim window As HostWindow
+        Try
+            window = Open(FlowsheetFile.Load(args(0)), If(args.Length > 1, args(1), ""))
+        Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is FormatException OrElse TypeOf ex Is ArgumentException
+            Console.Error.WriteLine(ex.Message)
+            Environment.Exit(1)
+            Return
+        End Try
+        System.Windows.Forms.Application.Run(window)
     End Sub
 
     ''' <summary>Opens and shows a window with FormFarm on the object at path (the flowsheet when empty).</summary>
@@ -54,11 +62,16 @@ Public Class HostWindow
         frame.BringToFront()
         Dim ocx As Object = CreateByProgId(FormFarmProgId)
         Farm = DirectCast(ocx, Control)
-        Farm.Dock = DockStyle.Fill
         frame.Controls.Add(Farm)
         ' As the host does: the frame's handle, then the context, and only then the window is shown.
         ocx.OCXhWnd = Handle.ToInt32()
         ocx.ControlContext = context
+    End Sub
+
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        MyBase.OnLoad(e)
+        ' FormFarm fills the frame as it opens, and on that resize fits the frame to its form.
+        Farm.Dock = DockStyle.Fill
     End Sub
 
     Private Sub AddMessage(text As String)
