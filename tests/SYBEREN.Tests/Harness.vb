@@ -18,10 +18,12 @@ Public NotInheritable Class Harness
     Public ReadOnly Property Window As HostWindow
     ''' <summary>Every modal dialog seen, as "caption: message".</summary>
     Public ReadOnly Property Dialogs As New List(Of String)
+    ''' <summary>A modal dialog still open this long after it came is closed, and the test fails.</summary>
+    Public Property DialogTimeout As TimeSpan = TimeSpan.FromSeconds(10)
 
     Private ReadOnly _answers As New Queue(Of Answer)
     Private ReadOnly _problems As New List(Of String)
-    Private ReadOnly _seen As New HashSet(Of Form)
+    Private ReadOnly _seen As New Dictionary(Of Form, DateTime)
     Private ReadOnly _watcher As New Timer With {.Interval = 50}
 
     Private Class Answer
@@ -29,7 +31,12 @@ Public NotInheritable Class Harness
         Public Fill As Action(Of Form)
     End Class
 
+    Private Shared _active As Harness
+
     Public Sub New()
+        ' One watcher at a time answers the dialogs.
+        If _active IsNot Nothing Then Throw New InvalidOperationException("Dispose the previous harness first")
+        _active = Me
         AddHandler _watcher.Tick, AddressOf Watch
         _watcher.Start()
     End Sub
@@ -109,16 +116,38 @@ Public NotInheritable Class Harness
 
     Private Sub Watch(sender As Object, e As EventArgs)
         For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse _seen.Contains(f) Then Continue For
-            _seen.Add(f)
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            Dim came As DateTime
+            If _seen.TryGetValue(f, came) Then
+                If DateTime.Now - came > DialogTimeout Then
+                    _problems.Add("Still open after " & DialogTimeout.TotalSeconds & " s: " & DialogText(f))
+                    _seen(f) = DateTime.Now
+                    f.Close()
+                End If
+                Continue For
+            End If
+            _seen(f) = DateTime.Now
             Dim text = DialogText(f)
             Dialogs.Add(text)
             Dim answer = If(_answers.Count > 0, _answers.Dequeue(), Nothing)
             If answer Is Nothing Then _problems.Add("Unanswered dialog: " & text)
-            ' Answered after this tick returns, so a dialog the answer opens is watched in turn.
             Dim dialog = f
-            f.BeginInvoke(New MethodInvoker(Sub() Respond(dialog, answer, text)))
+            Later(Sub() Respond(dialog, answer, text))
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action from a one-shot timer of its own, so that a dialog the action opens runs its
+    ''' modal loop while the watcher goes on ticking (Mono runs no timer tick or BeginInvoke inside
+    ''' the same one).
+    ''' </summary>
+    Private Shared Sub Later(action As Action)
+        Dim once As New Timer With {.Interval = 1}
+        AddHandler once.Tick, Sub()
+                                  once.Dispose()
+                                  action()
+                              End Sub
+        once.Start()
     End Sub
 
     Private Sub Respond(f As Form, answer As Answer, text As String)
@@ -175,6 +204,7 @@ Public NotInheritable Class Harness
         Next
         Pump()
         _watcher.Dispose()
+        _active = Nothing
         AssertDialogsAnswered()
     End Sub
 End Class
