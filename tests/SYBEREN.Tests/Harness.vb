@@ -45,11 +45,11 @@ Public NotInheritable Class Harness
     Public Function Open(Optional path As String = "") As Control
         _Window = HostWindow.Open(Flowsheet, path)
         Pump()
-        Return Form
+        Return EmbeddedForm
     End Function
 
     ''' <summary>The configure form FormFarm embedded, or Nothing.</summary>
-    Public ReadOnly Property Form As Control
+    Public ReadOnly Property EmbeddedForm As Control
         Get
             Dim library = Window.Farm.GetType().Assembly
             Return Window.Farm.Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Assembly Is library)
