@@ -3,7 +3,7 @@
 ' THE FLOWSHEET FILE: one object or variable a line; "#" starts a comment; words are separated by
 ' blanks; a text holding blanks is quoted ("Reversible Flow Setter"). Names ignore case.
 '
-'   application Host 38.0                       Application.Name and .Version (first line)
+'   application Host 38.0                       Application.Name and .Version (else Host 1.0)
 '   components Default N2 O2 H2O                a component list (the first one is the
 '   componentset Ions Na Cl CounterIon            flowsheet's Componentlist); a component set
 '                                                 has Properties.Componentlist(name).IsComponentSet
@@ -17,11 +17,14 @@
 '   array Y(*) 0.25                             an indexed family: every element, Y("N2") or Y(3),
 '                                                 is made on first use with this value and options
 '   array C(node,*) 0 spec Initial state        "node" marks the node index: Initialize_Unit copies
-'                                                 node 1's values to nodes 2 to Nodes
+'                                                 node 1's values to nodes 2 to Nodes (the object's
+'                                                 or its parent's Nodes variable)
 '   array Part_Bal(*).q(node,*,*) 0             a dotted path makes sub-objects; an index in the
 '                                                 middle only gives the arity (all elements alike)
 '   var SolidComponentList Solids param         a variable whose value names a component list also
-'                                                 answers .Components
+'                                                 answers .Components; an object without its own
+'                                                 Componentlist has its parent's (at last the
+'                                                 flowsheet's)
 '   block GasBed gas_bed
 '   var Number_Layers 2 param                   Layer.Count and Layer(i) follow this variable
 '   layer gLayer                                the lines below describe every layer of the bed:
