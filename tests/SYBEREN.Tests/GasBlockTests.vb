@@ -25,7 +25,7 @@ Public Class GasBlockTests
         Using h As New Harness()
             h.Flowsheet.Resolve("Global.Model_Version").Value = "1.0"
             Assert.Equal(form, h.Open(path).GetType().Name)
-            For Each c In Harness.All(h.Form).OfType(Of ComboBox)()
+            For Each c In Harness.All(h.EmbeddedForm).OfType(Of ComboBox)()
                 Assert.Equal(CStr(Value(h, path & "." & CStr(c.Tag))), c.SelectedItem)
             Next
             Assert.Equal("21.0", Value(h, "Global.Model_Version"))

@@ -14,7 +14,7 @@ Public Class LiqIonFormTests
 
     ''' <summary>Clicks the enabled buttons but Define, which must be those named; each opens "path.text", Help the topic.</summary>
     Private Shared Sub ClickButtons(h As Harness, path As String, buttons As String, helpId As Integer)
-        Dim enabled = Harness.All(h.Form).OfType(Of Button)().Where(Function(b) b.Enabled AndAlso Not b.Text.StartsWith("Define")).ToList()
+        Dim enabled = Harness.All(h.EmbeddedForm).OfType(Of Button)().Where(Function(b) b.Enabled AndAlso Not b.Text.StartsWith("Define")).ToList()
         Assert.Equal(buttons.Split(" "c).OrderBy(Function(t) t), enabled.Select(Function(b) b.Text).OrderBy(Function(t) t))
         For Each b In enabled
             b.PerformClick()
