@@ -38,7 +38,7 @@ Namespace Global.ADSIMShared
                 combo.Items.Add(CStr(validValue))
             Next
             If index >= 0 Then
-                combo.SelectedIndex = index
+                combo.SelectedIndex = combo.FindStringExact(current)
             Else
                 combo.Text = current
             End If
