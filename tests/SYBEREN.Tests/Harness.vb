@@ -111,6 +111,8 @@ Public NotInheritable Class Harness
         For Each f In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse Not f.Visible OrElse _seen.Contains(f) Then Continue For
             _seen.Add(f)
+            ' A dialog hidden and shown again (an input box kept for reuse) is answered anew.
+            AddHandler f.VisibleChanged, Sub(d, a) If Not DirectCast(d, Form).Visible Then _seen.Remove(DirectCast(d, Form))
             Dim text = DialogText(f)
             Dialogs.Add(text)
             Dim answer = If(_answers.Count > 0, _answers.Dequeue(), Nothing)
