@@ -127,6 +127,8 @@ Public NotInheritable Class Harness
                 Continue For
             End If
             _seen(f) = DateTime.Now
+            ' A dialog hidden and shown again (an input box kept for reuse) is answered anew.
+            AddHandler f.VisibleChanged, Sub(d, a) If Not DirectCast(d, Form).Visible Then _seen.Remove(DirectCast(d, Form))
             Dim text = DialogText(f)
             Dialogs.Add(text)
             Dim answer = If(_answers.Count > 0, _answers.Dequeue(), Nothing)
