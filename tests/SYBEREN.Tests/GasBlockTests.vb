@@ -81,7 +81,7 @@ Public Class GasBlockTests
             h.Flowsheet.Resolve("GasInt.Model_Type").Value = "Non-Reversible Delay"
             h.Open("GasValve2")
             Assert.Equal("Non-Reversible Delay", Value(h, "GasValve2.Model_Type"))
-            Assert.Equal("Non-Reversible Delay", Value(h, "G14.Source_Unit_Type"))
+            Assert.Equal("Non-Reversible Delay", Value(h, "G15.Source_Unit_Type"))
             Assert.Equal("Non-Reversible Delay", Combo(h, 0).Text)
             Assert.False(Combo(h, 0).Enabled)
         End Using
