@@ -148,7 +148,7 @@ Public Class BedTests
             ClickCell(h, 2, 0)
             ClickCell(h, 3, 1)
             Assert.Equal({"GasBed.Layer(1).Configure", "GasBed.Layer(2).Specify"}, h.Views)
-            Assert.StartsWith("Host - GasBed.Layer(1):", h.Dialogs.Last())
+            Assert.StartsWith("Configure Block/Stream GasBed.Layer(1):", h.Dialogs.Last())
             Assert.Contains("Form view: GasBed.Layer(2).Specify", h.Messages)
         End Using
     End Sub
@@ -157,6 +157,7 @@ Public Class BedTests
     Public Sub BedPictureDrawsLayerBandsByHeight()
         Using h As New Harness()
             h.Flowsheet.Resolve("GasBed.Layer(1).Hb").Value = 3.0
+            h.Flowsheet.Resolve("GasBed.Layer(2).Hb").Value = 1.0
             h.Open("GasBed")
             ' Layer 2 is drawn on top, a quarter of the height; with equal heights it would take half.
             Dim height = Picture(h).ClientSize.Height
@@ -187,7 +188,7 @@ Public Class BedTests
                 Assert.Equal("Bed", h.Flowsheet.Resolve(streams(2 * i + 1) & ".Source_Unit_Type").Value)
                 Assert.False(h.Flowsheet.Resolve("Global.Cyclic").Value)
 
-                For Each b In h.Find("fraMain", h.Form).Controls.OfType(Of Button)().OrderBy(Function(c) c.Name)
+                For Each b In h.Find("fraMain", h.EmbeddedForm).Controls.OfType(Of Button)().OrderBy(Function(c) c.Name)
                     b.PerformClick()
                 Next
                 Assert.StartsWith(helps(i), h.Messages.Last())
