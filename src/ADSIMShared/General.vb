@@ -126,9 +126,8 @@ Namespace Global.ADSIMShared
 
         ''' <summary>Puts the image of the window with this handle on the clipboard.</summary>
         Public Sub CopyWindow(ByVal hWnd As Integer)
-            Using image As Bitmap = WindowImage(hWnd)
-                Clipboard.SetImage(image)
-            End Using
+            ' Not disposed: Mono's clipboard keeps the image and reads it only when it is asked for.
+            Clipboard.SetImage(WindowImage(hWnd))
         End Sub
 
         Friend Function WindowImage(ByVal hWnd As Integer) As Bitmap
