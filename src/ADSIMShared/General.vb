@@ -32,10 +32,11 @@ Namespace Global.ADSIMShared
             Dim index As Integer = -1
             combo.Items.Clear()
             For Each validValue As Object In variable.ValidValues
-                If index < 0 AndAlso String.Equals(CStr(validValue), current, StringComparison.OrdinalIgnoreCase) Then
-                    index = combo.Items.Count
-                End If
                 combo.Items.Add(CStr(validValue))
+            Next
+            ' Found after filling, since a sorted combo puts an item where its text belongs.
+            For Each item As String In combo.Items
+                If index < 0 AndAlso String.Equals(item, current, StringComparison.OrdinalIgnoreCase) Then index = combo.Items.IndexOf(item)
             Next
             If index >= 0 Then
                 combo.SelectedIndex = index
