@@ -25,7 +25,8 @@
 '   block GasBed gas_bed
 '   var Number_Layers 2 param                   Layer.Count and Layer(i) follow this variable
 '   layer gLayer                                the lines below describe every layer of the bed:
-'   var Nodes 10 param                            GasBed.Layer(1), GasBed.Layer(2)... of type gLayer
+'   var Nodes 10 param                            GasBed.Layer(1), GasBed.Layer(2)... of type gLayer;
+'                                                 a layer also answers its bed's parameters
 '
 '   stream G1 gas_Material_Connection GasFeed GasValve    a stream: name, type, from, to ("-": open)
 '   var Source_Unit_Type "" param                          its variables follow as for a block
@@ -70,7 +71,7 @@ Public Module FlowsheetFile
                         target = s : block = Nothing
                     Case "layer"
                         If block Is Nothing Then Throw New FormatException("layer outside a block")
-                        Dim layer As New HostModel(fs, block, "Layer", Word(w(1)))
+                        Dim layer As New HostModel(fs, block, "Layer", Word(w(1))) With {.IsLayer = True}
                         block.Members("Layer") = New Family With {.Name = "Layer", .Owner = block, .Template = layer, .Arity = 1, .CountVariable = "Number_Layers"}
                         target = layer
                     Case "var", "array"

@@ -228,6 +228,8 @@ Public Class HostModel
     ''' <summary>Name within the parent: "B1", "Layer(2)", "Part_Bal(1)".</summary>
     Friend Name As String
     Private ReadOnly _typeName As String
+    ''' <summary>A bed layer: it also answers the parameters of its bed (the host's external parameters).</summary>
+    Friend IsLayer As Boolean
     ''' <summary>Variables (HostVariable), sub-objects (HostModel) and indexed families (Family).</summary>
     Friend ReadOnly Members As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
@@ -286,7 +288,8 @@ Public Class HostModel
             If name.Equals("Componentlist", StringComparison.OrdinalIgnoreCase) Then
                 Return If(Parent Is Nothing, Flowsheet.Componentlist, Parent.GetMember(name, args))
             End If
-            Return Nothing
+            Dim outer = If(IsLayer AndAlso args.Length = 0, TryCast(Parent.GetMember(name, args), HostVariable), Nothing)
+            Return If(outer IsNot Nothing AndAlso outer.IsParameter, outer, Nothing)
         End If
         If TypeOf member Is Family Then
             Dim f = DirectCast(member, Family)
@@ -297,7 +300,7 @@ Public Class HostModel
     End Function
 
     Friend Function CloneAs(parent As HostModel, name As String) As HostModel
-        Dim copy As New HostModel(Flowsheet, parent, name, _typeName)
+        Dim copy As New HostModel(Flowsheet, parent, name, _typeName) With {.IsLayer = IsLayer}
         For Each kv In Members
             Dim m As Object = kv.Value
             If TypeOf m Is HostVariable Then
