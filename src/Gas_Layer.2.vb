@@ -61,6 +61,8 @@ Partial Public Class Gas_Layer
 			''''' Enable controls '''''
 
 			EnableControls()
+
+			InitialVelocitiesTemperature()
 			Cursor = System.Windows.Forms.Cursors.Default
 		Catch
 			DisplayError("UserControl_Show")

@@ -44,6 +44,7 @@ Partial Public Class Gas_Layer
                 If Not oProperty.Value Like .Text Then
                     oProperty.Value = .Text
                     EnableControls()
+                    If Index = 13 Then InitialVelocitiesTemperature()
                 End If
             End With
 
