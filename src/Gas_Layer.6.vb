@@ -11,7 +11,7 @@ Partial Public Class Gas_Layer
     ''' committed even when the user tabs or clicks away. A text box left out of this Handles list
     ''' gets no such commit.
     ''' </summary>
-    Private Sub txtBox_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.LostFocus, _txtOption_29.LostFocus, _txtOption_32.LostFocus, _txtOption_25.LostFocus, _txtOption_22.LostFocus
+    Private Sub txtBox_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.Leave, _txtOption_29.Leave, _txtOption_32.Leave, _txtOption_25.Leave, _txtOption_22.Leave
         Dim Index As Short = txtOption.GetIndex(eventSender)
 
         ' treat this as an enter if you leave, just backup
