@@ -5,11 +5,6 @@ Public Class BedTests
 
     Private Shared ReadOnly Beds As String() = {"GasBed", "LiqBed", "IonBed"}
 
-    ''' <summary>Calls a control's protected On&lt;Event&gt; method, as its window would.</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
     ''' <summary>A key down on the focused control, preprocessed as the message loop does.</summary>
     Private Shared Sub Press(c As Control, key As Keys)
         Dim m = Message.Create(c.Handle, &H100, New IntPtr(CInt(key)), IntPtr.Zero)
@@ -22,7 +17,7 @@ Public Class BedTests
 
     Private Shared Sub ClickCell(h As Harness, column As Integer, row As Integer)
         Dim r = Grid(h).GetCellDisplayRectangle(column, row, False)
-        Raise(Grid(h), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0))
+        Harness.Raise(Grid(h), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0))
     End Sub
 
     ''' <summary>The bed picture's drawing box (inside the UserControlBed of the same name).</summary>
@@ -33,7 +28,7 @@ Public Class BedTests
     ''' <summary>Moves the mouse over the picture at height y and returns the tooltip shown.</summary>
     Private Shared Function Hover(h As Harness, y As Integer) As String
         Dim bed = h.Find("pbxBed")
-        Raise(Picture(h), "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 10, y, 0))
+        Harness.Raise(Picture(h), "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 10, y, 0))
         Dim tip = DirectCast(bed.GetType().GetProperty("toolTip", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(bed), ToolTip)
         Return tip.GetToolTip(Picture(h))
     End Function
@@ -53,21 +48,18 @@ Public Class BedTests
                 h.Open(bed)
                 Dim txt = h.Find("_txtOption_0")
                 Dim layers = h.Flowsheet.Resolve(bed & ".Number_Layers")
-                txt.Text = "3"
-                Raise(txt, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                Harness.TypeKey(txt, "3", ChrW(13))
                 Assert.Equal(3, CInt(layers.Value))
                 Assert.Equal(3, Grid(h).RowCount)
                 Assert.StartsWith("Layer 3 - ", Hover(h, 5))
 
-                txt.Text = "7"
-                Raise(txt, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
+                Harness.TypeKey(txt, "7", ChrW(27))
                 Assert.Equal("3", txt.Text)
                 h.AnswerNext("OK")
-                txt.Text = "0"
-                Raise(txt, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                Harness.TypeKey(txt, "0", ChrW(13))
                 h.AnswerNext("OK")
                 txt.Text = "x"
-                Raise(txt, "OnLeave", EventArgs.Empty)
+                Harness.Raise(txt, "OnLeave", EventArgs.Empty)
                 Harness.Pump(200)
                 Assert.Equal("3", txt.Text)
                 Assert.Equal(3, CInt(layers.Value))
@@ -75,7 +67,7 @@ Public Class BedTests
                 Assert.Equal({type & ": You must have 1 or more layers in the bed", type & ": The value you have entered is not numeric"}, h.Dialogs)
 
                 txt.Text = "1"
-                Raise(txt, "OnLeave", EventArgs.Empty)
+                Harness.Raise(txt, "OnLeave", EventArgs.Empty)
                 Assert.Equal(1, CInt(layers.Value))
                 Assert.Equal(1, Grid(h).RowCount)
             End Using
@@ -114,9 +106,9 @@ Public Class BedTests
             Dim orientation = DirectCast(h.Find("_cboOption_1"), ComboBox)
             Assert.True(check.Checked And orientation.Enabled)
 
-            Raise(check, "OnClick", EventArgs.Empty)
+            Harness.Raise(check, "OnClick", EventArgs.Empty)
             Assert.False(hydroHead.Value Or orientation.Enabled)
-            Raise(check, "OnClick", EventArgs.Empty)
+            Harness.Raise(check, "OnClick", EventArgs.Empty)
             Assert.True(hydroHead.Value And orientation.Enabled)
             orientation.SelectedIndex = orientation.Items.IndexOf("Horizontal")
             Assert.Equal("Horizontal", h.Flowsheet.Resolve("LiqBed.Orientation").Value)
@@ -138,7 +130,7 @@ Public Class BedTests
             Assert.False(view.IsCurrentCellInEditMode)
             Assert.Equal("Zeolite", h.Flowsheet.Resolve("GasBed.Layer_Description(2)").Value)
 
-            Raise(view, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+            Harness.Raise(view, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
             view.EditingControl.Text = "Junk"
             Press(view.EditingControl, Keys.Escape)
             Assert.Equal("Adsorbent", view(1, 0).Value)
@@ -170,7 +162,7 @@ Public Class BedTests
 
             ' Only the launch: the host window on a layer is checked with the grid.
             h.Flowsheet.Application.Simulation.ConfigureHandler = Nothing
-            Raise(Picture(h), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, height * 4 \ 5, 0))
+            Harness.Raise(Picture(h), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, height * 4 \ 5, 0))
             Assert.Equal({"GasBed.Layer(1).Configure"}, h.Views)
         End Using
     End Sub

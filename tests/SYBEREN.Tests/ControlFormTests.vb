@@ -1,18 +1,7 @@
-Imports System.Reflection
 Imports Host
 
 ''' <summary>The controller, static isotherm and dynamics connector forms, and the global check they run.</summary>
 Public Class ControlFormTests
-
-    ''' <summary>Raises a protected On&lt;event&gt; of a control, as typing or leaving it does.</summary>
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
-    End Sub
-
-    Private Shared Sub Key(box As Control, text As String, key As Char)
-        box.Text = text
-        Raise(box, "KeyPress", New KeyPressEventArgs(key))
-    End Sub
 
     ' ---------------------------------------------------------------- pCont
 
@@ -55,16 +44,16 @@ Public Class ControlFormTests
             h.Open("PCont")
             Dim sp As Object = h.Flowsheet.Resolve("PCont.Set_Point")
             Dim box = h.Find("_txtOption_3")
-            Key(box, "2.5", ChrW(13))
+            Harness.TypeKey(box, "2.5", ChrW(13))
             Assert.Equal(2.5, CDbl(sp.Value))
             h.AnswerNext("OK")
-            Key(box, "11", ChrW(13))
+            Harness.TypeKey(box, "11", ChrW(13))
             h.AnswerNext("OK")
             box.Text = "abc"
-            Raise(box, "Leave", EventArgs.Empty)
+            Harness.Raise(box, "OnLeave", EventArgs.Empty)
             Assert.Equal(2.5, CDbl(sp.Value))
             Assert.Equal("2.5", box.Text)
-            Key(box, "7", ChrW(27))
+            Harness.TypeKey(box, "7", ChrW(27))
             Assert.Equal("2.5", box.Text)
             Assert.Equal(2.5, CDbl(sp.Value))
             h.AssertDialogsAnswered()
@@ -175,7 +164,7 @@ Public Class ControlFormTests
             Assert.False(specify.Enabled)
             DirectCast(h.Find("_cboOpt_0"), ComboBox).SelectedItem = "Local"
             For Each box In {pDriven, rFlow, oneBed}
-                Raise(box, "Click", EventArgs.Empty)
+                Harness.Raise(box, "OnClick", EventArgs.Empty)
             Next
             Assert.Equal("Local", g.GlobalPropMode.Value)
             Assert.True(g.GlobalPDriven.Value)

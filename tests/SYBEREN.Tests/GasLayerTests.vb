@@ -1,14 +1,7 @@
-Imports System.Reflection
-
 ''' <summary>Gas_Layer on the sample's GasBed.Layer(1), through FormFarm and the host stand-in.</summary>
 Public Class GasLayerTests
 
     Private Const Layer As String = "GasBed.Layer(1)"
-
-    Private Shared Sub Press(box As Control, text As String, key As Char)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyPressEventArgs(key)})
-    End Sub
 
     Private Shared Sub Pick(combo As Control, text As String)
         With DirectCast(combo, ComboBox)
@@ -54,7 +47,7 @@ Public Class GasLayerTests
             Next
             h.Open(Layer)
             h.AnswerNext("Interpolate")
-            Press(h.Find("_txtOption_1"), "19", ChrW(13))
+            Harness.TypeKey(h.Find("_txtOption_1"), "19", ChrW(13))
 
             Assert.Equal(19, CInt(L.Nodes.Value))
             ' New node p lies at old node (p + 1) / 2: a linear profile stays linear.
@@ -85,9 +78,9 @@ Public Class GasLayerTests
             Assert.Contains(Layer & ".Initialize_Unit", h.Calls)
 
             h.AnswerNext("Cancel")
-            Press(nodes, "15", ChrW(13))
+            Harness.TypeKey(nodes, "15", ChrW(13))
             Assert.Equal("12", nodes.Text)
-            Press(nodes, "7", ChrW(27))
+            Harness.TypeKey(nodes, "7", ChrW(27))
             Assert.Equal("12", nodes.Text)
             Assert.Equal(12, CInt(fs.Resolve(Layer & ".Nodes").Value))
         End Using
@@ -103,12 +96,12 @@ Public Class GasLayerTests
             h.Find("_txtOption_1").Focus()
             For Each entry In {"abc", "4.5", "3"}
                 h.AnswerNext("OK")
-                Press(h.Find("_txtOption_1"), entry, ChrW(13))
+                Harness.TypeKey(h.Find("_txtOption_1"), entry, ChrW(13))
                 Assert.Equal("10", h.Find("_txtOption_1").Text)
             Next
             h.AnswerNext("OK")
-            Press(h.Find("_txtOption_22"), "0", ChrW(13))
-            Press(h.Find("_txtOption_22"), "2", ChrW(13))
+            Harness.TypeKey(h.Find("_txtOption_22"), "0", ChrW(13))
+            Harness.TypeKey(h.Find("_txtOption_22"), "2", ChrW(13))
             Assert.Equal(2, CInt(fs.Resolve(Layer & ".Gas_Reactions").Value))
             Assert.Equal(10, CInt(fs.Resolve(Layer & ".Nodes").Value))
             Assert.Contains("not numeric or an integer", h.Dialogs(0))
@@ -119,7 +112,7 @@ Public Class GasLayerTests
 
             ' Outside 1-D a node count is stored with no node dialog.
             fs.Resolve("GasBed.Dimension").Value = "2-D"
-            Press(h.Find("_txtOption_1"), "14", ChrW(13))
+            Harness.TypeKey(h.Find("_txtOption_1"), "14", ChrW(13))
             Assert.Equal(14, CInt(fs.Resolve(Layer & ".Nodes").Value))
         End Using
     End Sub
@@ -135,7 +128,7 @@ Public Class GasLayerTests
             Next
             h.Open(Layer)
             Pick(h.Find("_cboOption_6"), "Particle MB")
-            Press(h.Find("_txtOption_32"), "9", ChrW(13))
+            Harness.TypeKey(h.Find("_txtOption_32"), "9", ChrW(13))
 
             Assert.Equal(9, CInt(L.NPart.Value))
             ' Interior points 2..8 spread over the old interior points 2..4.

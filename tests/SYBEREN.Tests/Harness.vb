@@ -183,6 +183,17 @@ Public NotInheritable Class Harness
         Return f.Text & ": " & message
     End Function
 
+    ''' <summary>Calls a control's protected On&lt;Event&gt; method, as its window does on a user's input.</summary>
+    Public Shared Sub Raise(c As Control, method As String, e As EventArgs)
+        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>Types text into a box, then presses key (Enter, Esc...) in it, as the user does.</summary>
+    Public Shared Sub TypeKey(box As Control, text As String, key As Char)
+        box.Text = text
+        Raise(box, "OnKeyPress", New KeyPressEventArgs(key))
+    End Sub
+
     Public Shared Iterator Function All(root As Control) As IEnumerable(Of Control)
         For Each c As Control In root.Controls
             Yield c

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The bed layer forms Liq_Layer and IonX_Layer, opened through FormFarm on LiqBed.Layer(1) and IonBed.Layer(1).</summary>
 Public Class LiqIonLayerTests
 
@@ -26,8 +24,7 @@ Public Class LiqIonLayerTests
     ''' <summary>Types text into the node box and presses the key, as the user does.</summary>
     Private Shared Function Nodes(h As Harness, text As String, Optional key As Char = ChrW(13)) As TextBox
         Dim box = DirectCast(h.Find("_txtOption_1"), TextBox)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyPressEventArgs(key)})
+        Harness.TypeKey(box, text, key)
         Harness.Pump(100)
         Return box
     End Function
