@@ -83,7 +83,12 @@ Partial Public Class Gas_Layer
 
                 ' Option 17 offers the axial-dispersion entry only when option 3 does not end in
                 ' "only". Checking axial first prevents removing a missing entry or adding a
-                ' second copy on repeated calls.
+                ' second copy on repeated calls. The list edit may raise SelectedIndexChanged and
+                ' clear the text; IsInitializing keeps the handler from writing that back, and the
+                ' text is put back after.
+                Dim wasInitializing As Boolean = IsInitializing
+                Dim kgType As String = .cboOption(17).Text
+                IsInitializing = True
                 If .cboOption(3).Text Like "*only" And axial > -1 Then
                     .cboOption.Item(17).Items.RemoveAt(axial)
                 End If
@@ -91,6 +96,8 @@ Partial Public Class Gas_Layer
                 If Not (.cboOption(3).Text Like "*only") And axial = -1 Then
                     .cboOption.Item(17).Items.Add("Based on Axial Dispersion")
                 End If
+                .cboOption(17).Text = kgType
+                IsInitializing = wasInitializing
 
                 .lblOption.Item(30).Enabled = ControlContext.Dimension.Value Like "*2-*" And ControlContext.Bed_Orientation.Value Like "*vertical*"
                 .cboOption.Item(30).Enabled = .lblOption.Item(30).Enabled

@@ -653,7 +653,7 @@ Imports SYBEREN.UserControlBase
 		
 	End Sub
 	
-	Private Sub txtBox_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.LostFocus
+	Private Sub txtBox_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.Leave
 		' Leaving the node box is handled like pressing Enter, so the value is checked and
 		' committed, or restored, on focus loss as well.
 		Call txtOption_KeyPress(eventSender, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))

@@ -1073,10 +1073,10 @@ Partial Public Class Liq_Layer
         End Try
     End Sub
 
-    Private Sub NumberOfNodes_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.LostFocus
-        ' Leaving the node box commits it as if Enter were pressed. Opening the node dialog also
-        ' takes focus away, which calls this again while the first call is still running; bFlag in
-        ' txtOption_KeyPress stops that nested call.
+    Private Sub NumberOfNodes_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.Leave
+        ' Leaving the node box commits it as if Enter were pressed. Leave, unlike LostFocus, does
+        ' not fire again when the node dialog or a refusal message takes the focus; bFlag in
+        ' txtOption_KeyPress still stops a nested call.
         Call txtOption_KeyPress(eventSender, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
     End Sub
 

@@ -15,8 +15,8 @@ Friend Class frmNodeHandle
 		Dim Index As Short = Command1.GetIndex(eventSender)
 		ButtonPressed = Index
 		
-		' Hiding rather than closing leaves the form and ButtonPressed readable by the caller.
-		Me.Hide()
+		' Closing ends the modal dialog; a form shown with ShowDialog is not disposed, so ButtonPressed stays readable by the caller.
+		Me.Close()
 	End Sub
 	
 	Private Sub frmNodeHandle_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -87,6 +87,39 @@ Public Class GasLayerTests
     End Sub
 
     <Fact>
+    Public Sub EveryLayerFormTakesInputAfterEachNodeDialogButton()
+        For Each c In {New With {.Path = Layer, .Button = "Same as node 1"},
+                       New With {.Path = "LiqBed.Layer(1)", .Button = "Interpolate"},
+                       New With {.Path = "IonBed.Layer(1)", .Button = "Cancel"}}
+            Using h As New Harness()
+                h.Open(c.Path)
+                h.AnswerNext(c.Button)
+                Harness.TypeKey(h.Find("_txtOption_1"), "12", ChrW(13))
+                Harness.Pump(100)
+                Assert.True(h.Window.Enabled, c.Path & " after " & c.Button)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ConvectionOnlyDropsTheAxialKgChoiceAndKeepsKgType()
+        Using h As New Harness()
+            Dim L As Object = h.Flowsheet.Resolve(Layer)
+            L.Material_Balance_Assumption.Value = "Convection Only"
+            h.Open(Layer)
+            Assert.Equal("Constant", L.Kg_Type.Value)
+            Assert.Equal("Constant", h.Find("_cboOption_17").Text)
+            Pick(h.Find("_cboOption_3"), "Convection with Constant Dispersion")
+            Assert.Contains("Based on Axial Dispersion", DirectCast(h.Find("_cboOption_17"), ComboBox).Items.Cast(Of String)())
+            Pick(h.Find("_cboOption_3"), "Convection Only")
+            Assert.Equal("Constant", L.Kg_Type.Value)
+            Assert.Equal("Constant", h.Find("_cboOption_17").Text)
+            Assert.DoesNotContain("Based on Axial Dispersion", DirectCast(h.Find("_cboOption_17"), ComboBox).Items.Cast(Of String)())
+            Assert.Empty(h.Dialogs)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CountsRefuseWhatIsNotWholeOrBelowTheirMinimum()
         Using h As New Harness()
             Dim fs As Object = h.Flowsheet

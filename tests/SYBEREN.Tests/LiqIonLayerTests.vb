@@ -75,6 +75,21 @@ Public Class LiqIonLayerTests
     End Sub
 
     <Fact>
+    Public Sub RefusedNodeCountShowsOneMessageWhileTheBoxHasTheFocus()
+        For Each path In {LiqPath, IonPath}
+            Using h As New Harness()
+                h.Open(path)
+                h.Window.Activate()
+                h.Find("_txtOption_1").Focus()
+                ' The message takes the focus; a second check on that would come unanswered.
+                h.AnswerNext("OK")
+                Assert.Equal("10", Nodes(h, "4").Text)
+                Assert.Equal(1, h.Dialogs.Count)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub NodeCountSameAsNode1InitializesOnLeaving()
         For Each c In {New With {.Path = LiqPath, .Component = "N2"}, New With {.Path = IonPath, .Component = "Na"}}
             Using h As New Harness()
