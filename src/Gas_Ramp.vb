@@ -364,9 +364,9 @@ Option Compare Text
                     ElseIf .Tag Like "unit*" And .Text Like "delay" Then
                         oValue.Value = .Text
                         System.Windows.Forms.Application.DoEvents()
+                        UpdateStreams()
                         LoadValues()
                         EnableControls()
-                        UpdateStreams()
                     ElseIf .Tag Like "model*" Then
                         oValue.Value = .Text
                         EnableControls()

@@ -105,7 +105,7 @@ Public Class Static_Isotherm
                 General.LoadValidValues(gCbo, gPropValue)
                 IsLoading = False
 
-                If gCbo.Tag Like "isotherm_form" And gCbo.Text Like "ionx*" Then
+                If gCbo.Tag Like "isotherm_phase" And gCbo.Text Like "ionx*" Then
                     Check_CounterIon()
                 End If
             Next gCbo

@@ -191,6 +191,7 @@ Partial Public Class pCont
 				' Option Compare Text makes Like ignore case here, so a list choice that differs
 				' only in case is not written back.
 				If Not objOptPar.Value Like cboOption(Index).Text Then objOptPar.Value = cboOption(Index).Text
+				EnableControls()
 		End Select
 		
 		objOptPar = Nothing
@@ -238,7 +239,7 @@ Partial Public Class pCont
         'enable and disable buttons
         If Not Simulation.Status Like sLastStatus Then
             sLastStatus = Simulation.Status
-            lblOption(1).Enabled = Not Simulation.Status Like "running" And Not Simulation.Status Like "stepping"
+            lblOption(1).Enabled = Not Simulation.Status Like "running" And Not Simulation.Status Like "stepping" And cboOption(0).Text Like "auto"
             cboOption(1).Enabled = lblOption(1).Enabled
             lblOption(5).Enabled = lblOption(1).Enabled And cboOption(0).Text Like "auto"
             cboOption(5).Enabled = lblOption(5).Enabled

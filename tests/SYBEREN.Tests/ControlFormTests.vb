@@ -39,6 +39,33 @@ Public Class ControlFormTests
     End Sub
 
     <Fact>
+    Public Sub ControllerMinimumAndMaximumFollowClippingAndNormalization()
+        Using h As New Harness()
+            h.Open("PCont")
+            DirectCast(h.Find("_cboOption_5"), ComboBox).SelectedItem = "Yes"
+            Assert.True(h.Find("_txtOption_7").Enabled)
+            Assert.True(h.Find("_txtOption_8").Enabled)
+            DirectCast(h.Find("_cboOption_6"), ComboBox).SelectedItem = "Yes"
+            DirectCast(h.Find("_cboOption_5"), ComboBox).SelectedItem = "No"
+            Assert.True(h.Find("_txtOption_7").Enabled)
+            DirectCast(h.Find("_cboOption_6"), ComboBox).SelectedItem = "No"
+            Assert.False(h.Find("_txtOption_7").Enabled)
+            Assert.False(h.Find("_txtOption_8").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ControllerInManualKeepsActionDisabledPastTheTimer()
+        Using h As New Harness()
+            h.Flowsheet.Resolve("PCont.Auto_Man").Value = 0
+            h.Open("PCont")
+            Harness.Pump(600)
+            Assert.False(h.Find("_cboOption_1").Enabled)
+            Assert.False(h.Find("_lblOption_1").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ControllerBoxChecksBoundsAndEscRestores()
         Using h As New Harness()
             h.Open("PCont")
@@ -130,6 +157,19 @@ Public Class ControlFormTests
             Assert.True(h.Find("_cboOption_5").Enabled)
             Assert.Equal(2, h.Dialogs.Count)
             Assert.StartsWith("No Counter Ion: There is no component named ""CounterIon"" in" & vbCrLf & "the current component list Default!", h.Dialogs(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IsothermOpenedInIonExchangeWarnsOnlyWithoutCounterIon()
+        Using h As New Harness()
+            h.Flowsheet.Resolve("Isotherm.Isotherm_Phase").Value = "IonX"
+            h.Open("Isotherm")
+            Assert.Empty(h.Dialogs)
+            h.Flowsheet.Resolve("Isotherm.Componentlist").Value = "Default"
+            h.AnswerNext("OK")
+            h.Open("Isotherm")
+            Assert.StartsWith("No Counter Ion:", h.Dialogs.Single())
         End Using
     End Sub
 

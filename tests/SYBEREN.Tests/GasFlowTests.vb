@@ -174,6 +174,18 @@ Public Class GasFlowTests
     End Sub
 
     <Fact>
+    Public Sub RampRefusedDelayShowsProductWithEstimateDisabled()
+        Using h As New Harness()
+            h.AnswerNext("OK")
+            h.Open("GasRamp3")
+            Choose(h, "_cboOption_1", "Delay")
+            Assert.Equal("Product", Value(h, "GasRamp3.Unit_Location"))
+            Assert.Equal("Product", h.Find("_cboOption_1").Text)
+            Assert.False(h.Find("_cmdMain_3").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RampNotionalVolumeAsksAgainUntilAWholeNumber()
         Using h As New Harness()
             h.Open("GasRamp")
