@@ -10,10 +10,7 @@ Public Class UserControlGrid
     Private _flowsheet As Object
 
     'Sending Keystrokes to a Control in .Net
-    Private Declare Unicode Sub keybd_event Lib "user32.dll" _
-         (ByVal bVk As Byte, ByVal bScan As Byte, _
-          ByVal dwFlags As Integer, _
-          ByVal dwExtraInfo As Integer)
+    ' keybd_event: stubs/User32/User32.vb stands in for user32.dll's, which cannot be had here.
 
     Property ControlContext() As Object
         Get

@@ -11,6 +11,12 @@ Public Class BedTests
         c.PreProcessMessage(m)
     End Sub
 
+    ''' <summary>The character of a key, as the message loop hands it to the window the key went to.</summary>
+    Private Shared Sub TypeChar(c As Control, ch As Char)
+        Dim m = Message.Create(c.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)
+        GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {m})
+    End Sub
+
     Private Shared Function Grid(h As Harness) As DataGridView
         Return DirectCast(h.Find("ultraGridMain").Controls(0), DataGridView)
     End Function
@@ -113,6 +119,29 @@ Public Class BedTests
             orientation.SelectedIndex = orientation.Items.IndexOf("Horizontal")
             Assert.Equal("Horizontal", h.Flowsheet.Resolve("LiqBed.Orientation").Value)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub KeyOnADescriptionCellNotBeingEditedStartsTheEditWithItsCharacterOnce()
+        For Each bed In Beds
+            Using h As New Harness()
+                ' The editor puts the caret after the text: an empty description takes just what is typed.
+                h.Flowsheet.Resolve(bed & ".Layer_Description(1)").Value = ""
+                h.Open(bed)
+                Dim view = Grid(h)
+                view.CurrentCell = view(1, 0)
+                Press(view, Keys.Q)
+                TypeChar(view, "Q"c)
+                For Each ch In "uartz"
+                    TypeChar(view.EditingControl, ch)
+                Next
+                Press(view.EditingControl, Keys.Enter)
+                Assert.Equal("Quartz", h.Flowsheet.Resolve(bed & ".Layer_Description(1)").Value)
+                For Each key In {Keys.Left, Keys.Down, Keys.Tab}
+                    Press(view, key)
+                Next
+            End Using
+        Next
     End Sub
 
     <Fact>
