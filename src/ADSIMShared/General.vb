@@ -130,10 +130,16 @@ Namespace Global.ADSIMShared
             Clipboard.SetImage(WindowImage(hWnd))
         End Sub
 
+        ''' <summary>
+        ''' What the window with this handle shows, taken from the screen: under Mono DrawToBitmap
+        ''' paints only the window's own background, not its child controls.
+        ''' </summary>
         Friend Function WindowImage(ByVal hWnd As Integer) As Bitmap
             Dim window As Control = Control.FromHandle(New IntPtr(hWnd))
             Dim image As New Bitmap(window.Width, window.Height)
-            window.DrawToBitmap(image, New Rectangle(0, 0, window.Width, window.Height))
+            Using g As Graphics = Graphics.FromImage(image)
+                g.CopyFromScreen(window.PointToScreen(Point.Empty), Point.Empty, window.Size)
+            End Using
             Return image
         End Function
 

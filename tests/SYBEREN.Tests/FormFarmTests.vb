@@ -100,6 +100,20 @@ Public Class FormFarmTests
     End Sub
 
     <Fact>
+    Public Sub CopyAndPrintImageHoldsTheFormsControls()
+        Using h As New Harness()
+            h.Open("GasValve")
+            Harness.Pump(100)
+            Dim farm = h.Window.Farm
+            Dim image = DirectCast(GetType(ADSIMShared.General).GetMethod("WindowImage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {farm.Handle.ToInt32()}), Bitmap)
+            Dim label = h.Find("_lblOption_0")
+            Dim area = farm.RectangleToClient(label.RectangleToScreen(label.ClientRectangle))
+            Dim colours = From x In Enumerable.Range(area.Left, area.Width) From y In Enumerable.Range(area.Top, area.Height) Select image.GetPixel(x, y)
+            Assert.True(colours.Distinct().Count() > 1, "the label's text is not in the image")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FirstResizeAfterTheFormIsEmbeddedFitsAndTitlesTheHostWindowOnce()
         Using h As New Harness()
             Dim f = h.Open("GasValve")
