@@ -655,7 +655,7 @@ Imports SYBEREN.UserControlBase
 	
 	Private Sub txtBox_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.Leave
 		' Leaving the node box is handled like pressing Enter, so the value is checked and
-		' committed, or restored, on focus loss as well.
+		' committed, or restored, on leaving the box as well.
 		Call txtOption_KeyPress(eventSender, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
 	End Sub
 	
