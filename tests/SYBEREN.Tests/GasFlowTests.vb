@@ -2,8 +2,7 @@
 Public Class GasFlowTests
 
     Private Shared Sub Choose(h As Harness, combo As String, text As String)
-        Dim c = DirectCast(h.Find(combo), ComboBox)
-        c.SelectedIndex = c.Items.IndexOf(text)
+        Harness.Pick(h.Find(combo), text)
         Harness.Pump()
     End Sub
 

@@ -3,12 +3,6 @@ Public Class GasLayerTests
 
     Private Const Layer As String = "GasBed.Layer(1)"
 
-    Private Shared Sub Pick(combo As Control, text As String)
-        With DirectCast(combo, ComboBox)
-            .SelectedIndex = .Items.IndexOf(text)
-        End With
-    End Sub
-
     Private Shared Sub Click(h As Harness, name As String)
         DirectCast(h.Find(name), Button).PerformClick()
     End Sub
@@ -28,7 +22,7 @@ Public Class GasLayerTests
             Assert.True(h.Find("_txtOption_29").Enabled)       ' 2-D vertical bed: radial nodes...
             Assert.False(h.Find("_cboOption_3").Enabled)       ' ...instead of the material balance
 
-            Pick(h.Find("_cboOption_6"), "Particle MB")
+            Harness.Pick(h.Find("_cboOption_6"), "Particle MB")
             Assert.Equal("Particle MB", fs.Resolve(Layer & ".Kinetic_Model").Value)
             Assert.True(h.Find("_txtOption_32").Enabled)
             Assert.False(h.Find("_cboOption_5").Enabled)
@@ -109,9 +103,9 @@ Public Class GasLayerTests
             h.Open(Layer)
             Assert.Equal("Constant", L.Kg_Type.Value)
             Assert.Equal("Constant", h.Find("_cboOption_17").Text)
-            Pick(h.Find("_cboOption_3"), "Convection with Constant Dispersion")
+            Harness.Pick(h.Find("_cboOption_3"), "Convection with Constant Dispersion")
             Assert.Contains("Based on Axial Dispersion", DirectCast(h.Find("_cboOption_17"), ComboBox).Items.Cast(Of String)())
-            Pick(h.Find("_cboOption_3"), "Convection Only")
+            Harness.Pick(h.Find("_cboOption_3"), "Convection Only")
             Assert.Equal("Constant", L.Kg_Type.Value)
             Assert.Equal("Constant", h.Find("_cboOption_17").Text)
             Assert.DoesNotContain("Based on Axial Dispersion", DirectCast(h.Find("_cboOption_17"), ComboBox).Items.Cast(Of String)())
@@ -160,7 +154,7 @@ Public Class GasLayerTests
                 Next
             Next
             h.Open(Layer)
-            Pick(h.Find("_cboOption_6"), "Particle MB")
+            Harness.Pick(h.Find("_cboOption_6"), "Particle MB")
             Harness.TypeKey(h.Find("_txtOption_32"), "9", ChrW(13))
 
             Assert.Equal(9, CInt(L.NPart.Value))
@@ -181,8 +175,8 @@ Public Class GasLayerTests
             Dim fs As Object = h.Flowsheet
             h.Open(Layer)
             Click(h, "_cmdButtons_2")
-            Pick(h.Find("_cboOption_4"), "Constant Pressure & Velocity")
-            Pick(h.Find("_cboOption_13"), "Isothermal")
+            Harness.Pick(h.Find("_cboOption_4"), "Constant Pressure & Velocity")
+            Harness.Pick(h.Find("_cboOption_13"), "Isothermal")
             Click(h, "_cmdButtons_2")
             fs.Resolve("GasBed.Dimension").Value = "2-D"
             Click(h, "_cmdButtons_2")
@@ -205,7 +199,7 @@ Public Class GasLayerTests
             Dim L As Object = h.Flowsheet.Resolve(Layer)
             h.Open(Layer)
             Assert.Equal("Initial", L.Tg(10).Spec)
-            Pick(h.Find("_cboOption_13"), "Isothermal")
+            Harness.Pick(h.Find("_cboOption_13"), "Isothermal")
             Assert.Equal("Free", L.Tg(10).Spec)
             Assert.Equal("Free", L.Ts(10).Spec)
         End Using
@@ -265,10 +259,10 @@ Public Class GasLayerTests
     Public Sub ProceduresTabListsWhatTheChosenOptionsNeed()
         Using h As New Harness()
             h.Open(Layer)
-            Pick(h.Find("_cboOption_8"), "User Procedure")
-            Pick(h.Find("_cboOption_6"), "User Procedure")   ' a user kinetic model has no MTC
-            Pick(h.Find("_cboOption_11"), "User Procedure")
-            Pick(h.Find("_cboOption_15"), "User Procedure")
+            Harness.Pick(h.Find("_cboOption_8"), "User Procedure")
+            Harness.Pick(h.Find("_cboOption_6"), "User Procedure")   ' a user kinetic model has no MTC
+            Harness.Pick(h.Find("_cboOption_11"), "User Procedure")
+            Harness.Pick(h.Find("_cboOption_15"), "User Procedure")
             DirectCast(h.Find("stbOption"), TabControl).SelectedIndex = 6
             Assert.Equal({"pUser_g_DH", "pUser_g_Isotherm_C", "pUser_g_Kinetic"}, DirectCast(h.Find("lstProc"), ListBox).Items.Cast(Of String)())
         End Using

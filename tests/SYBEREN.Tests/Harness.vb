@@ -194,6 +194,13 @@ Public NotInheritable Class Harness
         Raise(box, "OnKeyPress", New KeyPressEventArgs(key))
     End Sub
 
+    ''' <summary>Picks the list item with this text in a combo box, as the user does.</summary>
+    Public Shared Sub Pick(combo As Control, text As String)
+        With DirectCast(combo, ComboBox)
+            .SelectedIndex = .Items.IndexOf(text)
+        End With
+    End Sub
+
     Public Shared Iterator Function All(root As Control) As IEnumerable(Of Control)
         For Each c As Control In root.Controls
             Yield c

@@ -9,7 +9,7 @@ Public Class LiqIonLayerTests
     End Function
 
     Private Shared Sub Choose(h As Harness, index As Integer, text As String)
-        Combo(h, index).SelectedIndex = Combo(h, index).Items.IndexOf(text)
+        Harness.Pick(Combo(h, index), text)
     End Sub
 
     Private Shared Sub ShowTab(h As Harness, index As Integer)
