@@ -117,8 +117,10 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
     End Sub
 
     Private Function TextWidth(ByVal Str As String) As Single
-        TextWidth = Me.CreateGraphics.MeasureString(Str,
-            Me.Font).Width
+        Using g As Graphics = Me.CreateGraphics
+            TextWidth = g.MeasureString(Str,
+                Me.Font).Width
+        End Using
     End Function
 
     ''' <summary>
@@ -247,9 +249,9 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
     Private Sub UserControl_Show()
 
         On Error Resume Next
-        ' This runs once per control. Both the ControlContext setter and VisibleChanged call it,
-        ' and the flag is only set at the end.
-        If bUserControl_Show_Done Then Exit Sub
+        ' This runs once per control, once it has a context. Both the ControlContext setter and
+        ' VisibleChanged call it, and the flag is only set at the end.
+        If bUserControl_Show_Done Or ControlContext Is Nothing Then Exit Sub
 
         Dim Value As String
         Dim oObje As Object

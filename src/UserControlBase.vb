@@ -55,9 +55,9 @@ Public Class UserControlBase
 
                 ' Imposto il Component Control Context della Usercontrol.
                 If Not bUserControl_Show_Done Then
-                    ' UserControl_Show runs at most once, from whichever happens first, context
-                    ' assignment or becoming visible; later assignments only refresh the cached
-                    ' references.
+                    ' UserControl_Show runs at most once with a context, from whichever happens first,
+                    ' context assignment or becoming visible with one; later assignments only refresh
+                    ' the cached references.
                     UserControl_Show()
                     bUserControl_Show_Done = True
                 End If
@@ -107,10 +107,11 @@ Public Class UserControlBase
     Private Sub UserControlBase_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
             ' If the control is shown before a context is assigned, UserControl_Show runs with
-            ' ControlContext still Nothing, so overrides must allow for that.
+            ' ControlContext still Nothing, so overrides must allow for that; it runs again when the
+            ' context comes.
             If Not bUserControl_Show_Done Then
                 UserControl_Show()
-                bUserControl_Show_Done = True
+                bUserControl_Show_Done = Not ControlContext Is Nothing
             End If
         End If
     End Sub

@@ -73,6 +73,25 @@ Public Class FormFarmTests
     End Sub
 
     <Fact>
+    Public Sub FarmOrFormShownBeforeItsContextShowsOnceTheContextComes()
+        Using h As New Harness()
+            Dim farm As Object = HostWindow.CreateByProgId(HostWindow.FormFarmProgId)
+            Dim valve As Object = HostWindow.CreateByProgId("SYBEREN380.Gas_Valve")
+            Dim w As New Form()
+            w.Controls.Add(farm)
+            w.Controls.Add(valve)
+            w.Show()
+            Harness.Pump()
+            farm.ControlContext = h.Flowsheet
+            valve.ControlContext = h.Flowsheet.Resolve("GasValve")
+            Harness.Pump()
+            Assert.True(h.Find("fraMain", farm).Visible)
+            Assert.NotEmpty(DirectCast(h.Find("_cboBlock_0", farm), ComboBox).Items)
+            Assert.Equal("Linear", h.Find("_cboOption_1", valve).Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ToolbarLaunchesVariablesCopiesPrintsAndOpensHelp()
         Using h As New Harness()
             h.Open()
