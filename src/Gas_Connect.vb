@@ -198,8 +198,12 @@ Partial Public Class Gas_Connect
 	Private Sub cboOption_DropDown(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboOption.DropDown
         Dim Index As Short = cboOption.GetIndex(CType(eventSender, System.Windows.Forms.ComboBox))
 		' Polling stops while a list is open so a refresh cannot reload the items under the user.
-		' A new selection turns the timer back on.
+		' Closing the list, with or without a new selection, turns the timer back on.
 		tmrUpdate.Enabled = False
+	End Sub
+	
+	Private Sub cboOption_DropDownClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboOption_0.DropDownClosed, _cboOption_1.DropDownClosed, _cboOption_2.DropDownClosed, _cboOption_3.DropDownClosed
+		tmrUpdate.Enabled = True
 	End Sub
 	
 	Private Sub cmdMain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdMain.Click

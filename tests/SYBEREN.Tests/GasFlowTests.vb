@@ -118,6 +118,10 @@ Public Class GasFlowTests
             h.AnswerInput("", "Cancel")
             Click(h, "_cmdMain_4")
             Assert.Equal(1.0, Value(h, "GasInt.Notional_Volume"))
+            ' Zero trains give no volume.
+            h.AnswerInput("0")
+            Click(h, "_cmdMain_4")
+            Assert.Equal(1.0, Value(h, "GasInt.Notional_Volume"))
             ' GasBed: 2 layers of 0.7 * 2 m * pi/4 m2; GasBed2: 0.75 * 1 m * pi m2; over 2 trains.
             h.AnswerInput("2")
             h.AnswerNext("OK")
@@ -244,6 +248,9 @@ Public Class GasFlowTests
     Public Sub ConnectionRefreshesWithinASecondOfAChange()
         Using h As New Harness()
             h.Open("G8")
+            ' A list opened and closed without a new choice stops the refresh only while it is open.
+            Harness.Raise(h.Find("_cboOption_3"), "OnDropDown", EventArgs.Empty)
+            Harness.Raise(h.Find("_cboOption_3"), "OnDropDownClosed", EventArgs.Empty)
             SetValue(h, "Global.Reporting", True)
             SetValue(h, "G8.Apply_Flow_Multiply", "Yes")
             Harness.Pump(1500)
