@@ -129,9 +129,9 @@ Partial Public Class Gas_Int
 
 				End If
 				
-				' A zero total, from beds with no layers or zero sizes, leaves the stored volume
-				' unchanged.
-				If dblNotionalVolume > 0 And Not bExit Then
+				' A zero total, from beds with no layers or zero sizes, or an infinite one, from zero
+				' trains, leaves the stored volume unchanged.
+				If dblNotionalVolume > 0 And Not Double.IsInfinity(dblNotionalVolume) And Not bExit Then
 					ControlContext.Notional_Volume.Value("BaseUnits") = dblNotionalVolume
 					MsgBox("The estimated notional volume" & vbNewLine & "was " & ControlContext.Notional_Volume.Value("CurrentUnits") & " " & ControlContext.Notional_Volume.Units & ".", MsgBoxStyle.Information, "Estimate Notional Volume")
 				End If
@@ -195,6 +195,7 @@ Partial Public Class Gas_Int
 	
 	Protected Overrides Sub UserControl_Terminate()
         'Set Objects to nothing
+        If Not FrmInputBox Is Nothing Then FrmInputBox.Dispose()
         FrmInputBox = Nothing
 
         MyBase.UserControl_Terminate()

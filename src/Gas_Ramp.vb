@@ -127,8 +127,8 @@ Option Compare Text
                     Loop
                 End If
                 ' A non-positive result, such as beds with no layer volume or a negative train
-                ' count, leaves Notional_Volume unchanged.
-                If dblVol > 0 And Not bCancelled Then
+                ' count, or an infinite one, from zero trains, leaves Notional_Volume unchanged.
+                If dblVol > 0 And Not Double.IsInfinity(dblVol) And Not bCancelled Then
                     ' The volume is written in base units but reported back in the variable's
                     ' current units.
                     ControlContext.Notional_Volume.Value("BaseUnits") = dblVol
@@ -236,6 +236,7 @@ Option Compare Text
 
     Protected Overrides Sub UserControl_Terminate()
 
+        If Not FrmInputBox Is Nothing Then FrmInputBox.Dispose()
         FrmInputBox = Nothing
         MyBase.UserControl_Terminate()
 
@@ -373,6 +374,7 @@ Option Compare Text
                         UpdateStreams()
                     Else
                         oValue.Value = .Text
+                        EnableControls()
                     End If
                 End If
                 oValue = Nothing
