@@ -126,6 +126,7 @@ Partial Public Class Gas_Layer
                                     frmTemp = New frmNodeHandle
                                     frmTemp.ShowDialog()
                                     ButtonPressed = frmTemp.ButtonPressed
+                                    frmTemp.Dispose()
                                     frmTemp = Nothing
                                     If ButtonPressed = 0 Then
                                         ' Incremental updates are off only around the count
@@ -782,6 +783,7 @@ Partial Public Class Gas_Layer
                                                 Me.ControlContext.Gas_Energy_Balance(1).Tg(1).X(k).Derivative = TgX_chi(k, 2)
 
                                                 Me.ControlContext.Ts(k).Value("BaseUnits") = Ts_chi(k)
+                                                Me.ControlContext.Ts(k).Spec = Me.ControlContext.Ts(1).Spec
                                                 Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Value("BaseUnits") = TsX_chi(k, 1)
                                                 Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Spec = Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(1).Spec
                                                 Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Derivative = TsX_chi(k, 2)
@@ -859,6 +861,13 @@ Partial Public Class Gas_Layer
                                         Me.Cursor = Cursors.Default
                                         Exit Sub
                                     End If
+                                    ' viewing blocks re-entry here as for the node count.
+                                    If viewing Then
+                                        tempptr = Nothing
+                                        Me.Cursor = Cursors.Default
+                                        Exit Sub
+                                    End If
+                                    viewing = True
 
                                     Me.ControlContext.Application.Msg("Obtaining current values...")
                                     System.Windows.Forms.Application.DoEvents()
@@ -1052,6 +1061,7 @@ Partial Public Class Gas_Layer
                                             Next j
                                         Next Component
                                     Next k
+                                    viewing = False
 
                                 Else
                                     ' Options other than Index 1 and 32 are stored directly once
@@ -1074,6 +1084,7 @@ Partial Public Class Gas_Layer
                     KeyAscii = 0
 
             End Select
+            If KeyAscii = 0 Then eventArgs.Handled = True
             tempptr = Nothing
             Me.Cursor = Cursors.Default
 

@@ -28,7 +28,7 @@ Partial Public Class Gas_Layer
     ''' ones, so code that reads strPhase may need to trim it first.
     ''' </summary>
     Dim lLastID As Integer
-    ' Set while a node count change is being applied, so a second Enter does not start another.
+    ' Set while a node or particle count change is being applied, so a second Enter does not start another.
     Dim viewing As Boolean
 
 #End Region

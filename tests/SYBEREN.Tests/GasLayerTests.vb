@@ -155,8 +155,17 @@ Public Class GasLayerTests
             Next
             h.Open(Layer)
             Harness.Pick(h.Find("_cboOption_6"), "Particle MB")
+            ' Enter pressed again while the remap runs starts no second one.
+            Dim again = False
+            AddHandler h.Flowsheet.Application.MessageAdded,
+                Sub(m)
+                    If m <> "Interpolating new values..." OrElse again Then Return
+                    again = True
+                    Harness.TypeKey(h.Find("_txtOption_32"), "9", ChrW(13))
+                End Sub
             Harness.TypeKey(h.Find("_txtOption_32"), "9", ChrW(13))
 
+            Assert.Single(h.Messages, "Obtaining current values...")
             Assert.Equal(9, CInt(L.NPart.Value))
             ' Interior points 2..8 spread over the old interior points 2..4.
             For k = 1 To 10
