@@ -332,6 +332,7 @@ Imports SYBEREN.UserControlBase
                                         objNodeHandle = New frmNodeHandle
                                         objNodeHandle.ShowDialog()
                                         Dim ButtonPressed As Short = objNodeHandle.ButtonPressed
+                                        objNodeHandle.Dispose()
                                         objNodeHandle = Nothing
                                         ' ButtonPressed 0 changes the node count and then copies
                                         ' node 1 to all nodes. 1 resamples the current profiles
@@ -632,6 +633,7 @@ Imports SYBEREN.UserControlBase
                     End If
                     KeyAscii = 0
             End Select
+            If KeyAscii = 0 Then eventArgs.Handled = True
 
 			'UPGRADE_NOTE: Object objParent may not be destroyed until it is garbage collected.
 			objParent = Nothing

@@ -283,7 +283,7 @@ Partial Public Class Liq_Layer
 
                 'Isotherm
                 If cboOption(9).Text Like "*procedure*" Then
-                    If cboOption(6).Text Like "solid" Or cboOption(8).Text Like "*I.A.S." Then
+                    If cboOption(6).Text Like "solid" Or cboOption(9).Text Like "*I.A.S." Then
                         .Items.Add("pUser_l_Isotherm_C")
                     ElseIf cboOption(6).Text Like "fluid" Then
                         .Items.Add("pUser_l_Isotherm_W")
@@ -343,9 +343,9 @@ Partial Public Class Liq_Layer
             If Not objProp.Value Like objCombo.Text Then
                 objProp.Value = objCombo.Text
                 EnableControls()
-                ' Temperature specs depend on the energy balance, so a change to combo 10
-                ' reapplies them.
-                If index = 10 Then
+                ' Temperature specs depend on the energy balance and the wall model, so a change
+                ' to combo 10 or 15 reapplies them.
+                If index = 10 Or index = 15 Then
                     Call InitialTemperature()
                 End If
             End If
@@ -621,6 +621,7 @@ Partial Public Class Liq_Layer
                                     Call mActiveNodeHandle.ShowDialog()
 
                                     iButton = mActiveNodeHandle.ButtonPressed
+                                    mActiveNodeHandle.Dispose()
                                     mActiveNodeHandle = Nothing
 
                                     Select Case iButton

@@ -270,6 +270,8 @@ Public Class LiqIonLayerTests
             Assert.Equal("Initial", layer.Tl(1).Spec)
             Assert.Equal("Initial", layer.Ts(9).Spec)
             Assert.Equal("Free", layer.Tw(9).Spec)
+            Choose(h, 15, "Rigorous")
+            Assert.Equal("Initial", layer.Tw(9).Spec)
         End Using
     End Sub
 
