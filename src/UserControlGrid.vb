@@ -195,7 +195,7 @@ Public Class UserControlGrid
                     e.Handled = True
                 ElseIf (e.KeyCode = Keys.Enter) Then
                     _saveChange = True
-                    ultraGridMain.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.CancelRowUpdate)
+                    ultraGridMain.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode)
                 End If
             Else
                 If (e.KeyCode = Keys.Escape) Then

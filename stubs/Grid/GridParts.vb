@@ -289,7 +289,7 @@ Namespace Infragistics.Win.UltraWinGrid
     ' Only the values the callers use; [Default] is that of a setting never made.
     Public Enum Activation : AllowEdit : NoEdit : Disabled : End Enum
     Public Enum ColumnStyle : [Default] : Button : End Enum
-    Public Enum UltraGridAction : EnterEditMode : CancelRowUpdate : End Enum
+    Public Enum UltraGridAction : EnterEditMode : ExitEditMode : CancelRowUpdate : End Enum
     Public Enum PerformAutoSizeType : VisibleRows : End Enum
     Public Enum CellClickAction : [Default] : EditAndSelectText : CellSelect : End Enum
     Public Enum HeaderClickAction : [Default] : SortMulti : [Select] : End Enum

@@ -87,8 +87,8 @@ Namespace Infragistics.Win.UltraWinGrid
 
         ''' <summary>
         ''' EnterEditMode edits the active cell (unless read-only or BeforeEnterEditMode cancels).
-        ''' CancelRowUpdate leaves edit mode, dropping what was typed since the edit began or since
-        ''' Enter committed it. Returns whether it was done.
+        ''' ExitEditMode leaves edit mode keeping what was typed; CancelRowUpdate leaves it dropping
+        ''' that. Returns whether it was done.
         ''' </summary>
         Public Function PerformAction(ByVal action As UltraGridAction) As Boolean
             If action = UltraGridAction.EnterEditMode Then
@@ -100,7 +100,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     _entering = False
                 End Try
             End If
-            Return ExitEditMode(cancel:=True)
+            Return ExitEditMode(cancel:=action = UltraGridAction.CancelRowUpdate)
         End Function
 
         Friend Property CellValue(ByVal row As Integer, ByVal column As Integer) As Object
@@ -157,15 +157,12 @@ Namespace Infragistics.Win.UltraWinGrid
 
         ''' <summary>
         ''' Raises KeyDown for a key pressed in the grid or its editor, before the grid acts on it.
-        ''' Enter in the editor first commits the typed text to the cell, so that a CancelRowUpdate in
-        ''' KeyDown keeps it; Esc does not, so there CancelRowUpdate puts the old value back. Unless
-        ''' KeyDown set Handled, Enter then ends the edit keeping the text, Esc ends it dropping the
-        ''' text, and F2 starts an edit; Enter and Esc do nothing else.
+        ''' Unless KeyDown set Handled, Enter then ends the edit keeping the text, Esc ends it
+        ''' dropping the text, and F2 starts an edit; Enter and Esc do nothing else.
         ''' </summary>
         Private Function ProcessKey(ByVal keyData As Keys) As Boolean
             Dim key = keyData And Keys.KeyCode
             Dim editing = _view.IsCurrentCellInEditMode
-            If editing AndAlso key = Keys.Enter Then _view.CommitEdit(DataGridViewDataErrorContexts.Commit)
             Dim e As New KeyEventArgs(keyData)
             OnKeyDown(e)
             If e.Handled Then Return True
