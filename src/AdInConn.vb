@@ -19,8 +19,8 @@ End Property
 
 Protected Overrides Sub UserControl_Show()
 
-    ' Clears the flag so the check boxes respond even if an earlier LoadValues stopped before
-    ' resetting it.
+    ' Clears the flag on every show, so the check boxes respond; LoadValues also clears it when it
+    ' fails.
     bUpdate = False
 
     If ControlContext Is Nothing Then Exit Sub
@@ -79,6 +79,7 @@ Private Sub LoadValues()
 ErrHandler:
 
     Call General.DisplayError("LoadValues")
+    bUpdate = False
     Exit Sub
 
 End Sub
@@ -116,12 +117,12 @@ Private Sub UpdateStreams()
                     End If
                 End If
                 ' The block's model type for its phase follows the destination unit type just set
-                ' on the stream.
-                If (ControlContext.IsGasOnly.Value) Then
+                ' on the stream, when the stream enters a block.
+                If (ControlContext.IsGasOnly.Value) And Stream.OutputConnected Then
                     If Not (ControlContext.ADSIMModelTypeG.Value Like Stream.Destination_Unit_Type.Value) Then
                         ControlContext.ADSIMModelTypeG.Value = Stream.Destination_Unit_Type.Value
                     End If
-                ElseIf (ControlContext.IsLiqOnly.Value) Then
+                ElseIf (ControlContext.IsLiqOnly.Value) And Stream.OutputConnected Then
                     If Not (ControlContext.ADSIMModelTypeL.Value Like Stream.Destination_Unit_Type.Value) Then
                         ControlContext.ADSIMModelTypeL.Value = Stream.Destination_Unit_Type.Value
                     End If

@@ -32,8 +32,8 @@ Imports Microsoft.VisualBasic.Compatibility
         End Get
     End Property
     Protected Overrides Sub UserControl_Show()
-        ' Cleared on every show, because a failure in LoadValues skips its reset and would
-        ' otherwise leave user edits ignored.
+        ' Cleared on every show, so user edits are never ignored; a failure in LoadValues also
+        ' clears it.
         bUpdate = False
 
         If ControlContext Is Nothing Then
@@ -77,6 +77,7 @@ Imports Microsoft.VisualBasic.Compatibility
         Catch
 
             ADSIMShared.General.DisplayError("LoadValues")
+            bUpdate = False
             Exit Sub
 
         End Try
@@ -122,14 +123,14 @@ Imports Microsoft.VisualBasic.Compatibility
                                 End If
 
                                 ' Gas-only is tested first, so a unit flagged as both only updates
-                                ' ADSIMModelTypeG.
-                                If ControlContext.IsGasOnly.Value Then
+                                ' ADSIMModelTypeG. A stream from no block leaves both alone.
+                                If ControlContext.IsGasOnly.Value And strm.InputConnected Then
                                     If Not ControlContext.ADSIMModelTypeG.Value Like strm.Source_Unit_Type.Value Then
                                         ' The unit takes its model type from the upstream unit
                                         ' type of the connected stream.
                                         ControlContext.ADSIMModelTypeG.Value = strm.Source_Unit_Type.Value
                                     End If
-                                ElseIf ControlContext.IsLiqOnly.Value Then
+                                ElseIf ControlContext.IsLiqOnly.Value And strm.InputConnected Then
                                     If Not ControlContext.ADSIMModelTypeL.Value Like strm.Source_Unit_Type.Value Then
                                         ControlContext.ADSIMModelTypeL.Value = strm.Source_Unit_Type.Value
                                     End If

@@ -221,6 +221,7 @@ Partial Public Class pCont
 
         For Each txtBox As TextBox In txtExternal
             Value = 0
+            objUOMPath = Nothing
             objTempVar = Split(txtBox.Tag, "|")
             objUOMPath = Flowsheet.Resolve(ControlContext.GetPath & "." & objTempVar(0))
             ' The Tag caches the last shown value as "name|value", so a box is rewritten only when
@@ -296,9 +297,9 @@ Partial Public Class pCont
     Private Sub txtOption_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtOption.Leave
         Dim Index As Short = txtOption.GetIndex(eventSender)
 
-        ' Leaving a box runs the Enter path, so every edit is committed, or reverted with a
-        ' message, even without pressing Enter.
-        txtOption_KeyPress(txtOption(Index), New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        ' Leaving an edited box runs the Enter path, so every edit is committed, or reverted with a
+        ' message, even without pressing Enter. An unedited box keeps the value behind its rounded text.
+        If txtOption(Index).Modified Then txtOption_KeyPress(txtOption(Index), New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
     End Sub
 
     Private Sub pCont_Resize(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize

@@ -70,13 +70,17 @@ Public Class ControlFormTests
         Using h As New Harness()
             h.Open("PCont")
             Dim sp As Object = h.Flowsheet.Resolve("PCont.Set_Point")
-            Dim box = h.Find("_txtOption_3")
+            Dim box = DirectCast(h.Find("_txtOption_3"), TextBox)
+            ' Leaving the box unedited keeps the value its rounded text stands for.
+            Harness.Raise(box, "OnLeave", EventArgs.Empty)
+            Assert.Equal(1.23456789, CDbl(sp.Value))
             Harness.TypeKey(box, "2.5", ChrW(13))
             Assert.Equal(2.5, CDbl(sp.Value))
             h.AnswerNext("OK")
             Harness.TypeKey(box, "11", ChrW(13))
             h.AnswerNext("OK")
             box.Text = "abc"
+            box.Modified = True
             Harness.Raise(box, "OnLeave", EventArgs.Empty)
             Assert.Equal(2.5, CDbl(sp.Value))
             Assert.Equal("2.5", box.Text)
@@ -222,7 +226,7 @@ Public Class ControlFormTests
     End Sub
 
     ''' <summary>Feed - DynIn - Bed - DynOut - Product, every unit flagged of one phase (Gas or Liq).</summary>
-    Private Shared Function OnePhase(phase As String) As HostFlowsheet
+    Private Shared Function OnePhase(phase As String, Optional openStream As String = "") As HostFlowsheet
         Dim lines As New List(Of String) From {
             "components Default A B",
             "global Model_Version ""21.0"" param", "global Cyclic False param",
@@ -235,7 +239,7 @@ Public Class ControlFormTests
                             "var ADSIMModelTypeG """" param", "var ADSIMModelTypeL """" param"})
         Next
         For Each s In {"S0 Feed DynIn", "S1 DynIn Bed", "S2 Bed DynOut", "S3 DynOut Product"}
-            Dim w = s.Split(" "c)
+            Dim w = If(openStream.StartsWith(s.Split(" "c)(0) & " "), openStream, s).Split(" "c)
             lines.AddRange({"stream " & w(0) & " unit_connection " & w(1) & " " & w(2), "var Source_Unit_Type """" param", "var Destination_Unit_Type """" param"})
         Next
         Return FlowsheetFile.Parse(lines)
@@ -256,6 +260,19 @@ Public Class ControlFormTests
             ' Only the connector's own stream is touched.
             Assert.Equal("", fs.Resolve("S0.Destination_Unit_Type").Value)
             Assert.Equal("", fs.Resolve("S3.Source_Unit_Type").Value)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("DynIn", "S1 DynIn -")>
+    <InlineData("DynOut", "S2 - DynOut")>
+    Public Sub ConnectorWhoseStreamIsOpenKeepsItsModelType(path As String, stream As String)
+        Using h As New Harness()
+            Dim fs = OnePhase("Gas", stream)
+            fs.Resolve(path & ".ADSIMModelTypeG").Value = "Bed"
+            HostWindow.Open(fs, path)
+            Harness.Pump()
+            Assert.Equal("Bed", fs.Resolve(path & ".ADSIMModelTypeG").Value)
         End Using
     End Sub
 
