@@ -255,7 +255,7 @@ Partial Public Class Gas_Bed
                                 If CShort(.Text) >= 1 Then
                                     If GasBedData.Value <> CShort(.Text) Then
                                         ' The timer stays off until the layer count, grid and
-                                        ' picture have all been updated.
+                                        ' picture have all been updated, or an error ends this.
                                         pbxBed.UpdateTimer.Enabled = False
                                         GasBedData.Value = CShort(.Text)
                                         pbxBed.LNumLayers = CShort(.Text)
@@ -292,6 +292,8 @@ Partial Public Class Gas_Bed
         Catch
             Call General.DisplayError("txtOption_KeyPress")
             Cursor = Cursors.Default
+            pbxBed.UpdateTimer.Enabled = True
+            eventArgs.Handled = True
 
         End Try
 

@@ -191,6 +191,8 @@ Public Class IonX_Bed
 err_Renamed:
         DisplayError("txtOption_KeyPress")
         Cursor = Cursors.Default
+        pbxBed.UpdateTimer.Enabled = True
+        KeyAscii = 0
 EventExitSub:
         ' A KeyAscii of 0 marks the key as handled, so Escape and Enter never reach the text box.
         eventArgs.KeyChar = Chr(KeyAscii)

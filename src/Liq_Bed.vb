@@ -64,6 +64,7 @@ Public Class Liq_Bed
 		Catch 
 			
 			Call General.DisplayError("LoadValues")
+			IsInitializing = False
 			
 		End Try
 		
@@ -305,7 +306,7 @@ Public Class Liq_Bed
 							'UPGRADE_WARNING: Couldn't resolve default property of object nVar.Value. Click for more: 'ms-help://MS.VSCC.V90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 							If nVar.Value <> CShort(tbox.Text) Then
 								' The update timer stays off while the model, picture and table
-								' change, and is turned back on only after the redraw.
+								' change, and is turned back on after the redraw or an error.
 								pbxBed.UpdateTimer.Enabled = False
 								'UPGRADE_WARNING: Couldn't resolve default property of object nVar.Value. Click for more: 'ms-help://MS.VSCC.V90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 								nVar.Value = CShort(tbox.Text)
@@ -352,6 +353,8 @@ ErrHandler:
 		Call General.DisplayError("txtOption_KeyPress")
 		'Change cursor back to default
 		Cursor = System.Windows.Forms.Cursors.Default
+		pbxBed.UpdateTimer.Enabled = True
+		KeyAscii = 0
 		
 EventExitSub: 
 		' KeyChar is rebuilt from KeyAscii on every path, including after an error. Zero means

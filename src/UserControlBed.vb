@@ -243,8 +243,9 @@ Public Class UserControlBed
         IncY(0) = 0
         For item = 1 To _lNumLayers
             ' Boundaries are cumulative pixel rows scaled to the bed height. Example: height 289
-            ' with layers of 1 and 3 m gives 0, 72 (72.25 rounded) and 289 (288.75 rounded).
-            IncY(item) = CInt(IncY(item - 1) + completeBedHeight * (LayerHeight(item - 1) / BedHeight))
+            ' with layers of 1 and 3 m gives 0, 72 (72.25 rounded) and 289 (288.75 rounded). A bed
+            ' of no height leaves every boundary at the top.
+            If BedHeight <> 0 Then IncY(item) = CInt(IncY(item - 1) + completeBedHeight * (LayerHeight(item - 1) / BedHeight))
         Next
 
         ' Cancellazione bed.
@@ -283,6 +284,9 @@ Public Class UserControlBed
                 gBed.DrawLine(penLine, 0, completeBedHeight - 1, completeBedWidth, completeBedHeight - 1)
             End If
         Next
+        penDash.Dispose()
+        penLine.Dispose()
+        penLast.Dispose()
     End Sub
 
 
@@ -355,6 +359,7 @@ Public Class UserControlBed
         gAdia.DrawLine(gLine, 43, 326, 59, 326)
         gAdia.DrawLine(gLine, 43, 326, 52, 317)
         gAdia.DrawLine(gLine, 60, 326, 52, 317)
+        gLine.Dispose()
     End Sub
 
 End Class

@@ -194,6 +194,14 @@ Public Class BedTests
             Harness.Raise(Picture(h), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, height * 4 \ 5, 0))
             Assert.Equal({"GasBed.Layer(1).Configure"}, h.Views)
         End Using
+        ' A bed of no height draws no band.
+        Using h As New Harness()
+            h.Flowsheet.Resolve("GasBed.Layer(1).Hb").Value = 0.0
+            h.Flowsheet.Resolve("GasBed.Layer(2).Hb").Value = 0.0
+            h.Open("GasBed")
+            Picture(h).Refresh()
+            Assert.Equal("", Hover(h, 50))
+        End Using
     End Sub
 
     <Fact>
