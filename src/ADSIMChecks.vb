@@ -307,7 +307,8 @@ eHandler:
         Catch
 
             ' Any failure, including a name that cannot be resolved, ends here and returns False.
-            ' Values already written before the failure stay changed.
+            ' Values already written before the failure stay changed. A file left open is closed.
+            FileClose()
             MsgBox("Serious error in file handling", _
                 MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Open Configuration")
             Return False
@@ -446,6 +447,7 @@ eHandler:
                     Next j
 
                     FileClose(i)
+                    Return True
 
                 End If
             End With
