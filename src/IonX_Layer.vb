@@ -287,12 +287,10 @@ Imports SYBEREN.UserControlBase
 			Cursor = System.Windows.Forms.Cursors.WaitCursor
 
             Dim objParent As Object
-            Dim objValue As Object
             Dim lNR As Integer
             Dim lNR_old As Integer
             Dim i As Integer
             Dim lNc As Integer
-            Dim vComps As Object
             Dim j As Integer
             Dim obj As Object
 
