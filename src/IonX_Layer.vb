@@ -299,11 +299,11 @@ Imports SYBEREN.UserControlBase
             objParent = Flowsheet.Resolve(ControlContext.GetPath & "." & txtOption(Index).Tag)
 
             Select Case KeyAscii
-                Case 27 ' Esc key pressed
+                Case System.Windows.Forms.Keys.Escape ' Esc key pressed
                     ' restore original value
                     txtOption(Index).Text = objParent.Value
                     KeyAscii = 0
-                Case 13 'Enter key..
+                Case System.Windows.Forms.Keys.Enter 'Enter key..
                     ' A value counts as an integer only if it is numeric and has no "." in it.
                     ' "12.0" is rejected, while CShort still throws for values beyond the Short
                     ' range.
@@ -656,7 +656,7 @@ Imports SYBEREN.UserControlBase
 	Private Sub txtBox_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _txtOption_1.Leave
 		' Leaving the node box is handled like pressing Enter, so the value is checked and
 		' committed, or restored, on leaving the box as well.
-		Call txtOption_KeyPress(eventSender, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+		Call txtOption_KeyPress(eventSender, New System.Windows.Forms.KeyPressEventArgs(ChrW(System.Windows.Forms.Keys.Enter)))
 	End Sub
 	
 	Public ReadOnly Property FormHeight() As Integer

@@ -572,13 +572,13 @@ Partial Public Class Liq_Layer
 
             Select Case Keyascii
 
-                Case 27 'Esc
+                Case System.Windows.Forms.Keys.Escape 'Esc
                     'UPGRADE_WARNING: Couldn't resolve default property of object objProp.Value. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                     txtOption(index).Text = objProp.Value
                     ' Esc discards the edit and reloads the stored value.
                     Keyascii = 0
 
-                Case 13 'Enter
+                Case System.Windows.Forms.Keys.Enter 'Enter
 
                     ' The InStr test refuses any decimal point, so "5.0" is rejected even though
                     ' IsNumeric accepts it.
@@ -1078,7 +1078,7 @@ Partial Public Class Liq_Layer
         ' Leaving the node box commits it as if Enter were pressed. Leave, unlike LostFocus, does
         ' not fire again when the node dialog or a refusal message takes the focus; bFlag in
         ' txtOption_KeyPress still stops a nested call.
-        Call txtOption_KeyPress(eventSender, New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        Call txtOption_KeyPress(eventSender, New System.Windows.Forms.KeyPressEventArgs(ChrW(System.Windows.Forms.Keys.Enter)))
     End Sub
 
 End Class
