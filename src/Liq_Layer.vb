@@ -547,21 +547,21 @@ Partial Public Class Liq_Layer
         Dim mActiveNodeHandle As frmNodeHandle
 
         'Integration vars
-        Dim dSrc(,) As Double
+        Dim dSrcTempLiq(,) As Double
         Dim dSrcPartConc(,,) As Double
-        Dim dSrcTempLiq(,,) As Double
-        Dim dSrcDTempLiq(,,) As Double
+        Dim dSrcW(,,) As Double
+        Dim dSrcCs(,,) As Double
         Dim dSrcTempSol(,) As Double
         Dim dSrcTempWall(,) As Double
 
-        Dim dDstL(,) As Double
-        Dim dDstZ(,) As Double
+        Dim dSrcPoints(,) As Double
+        Dim dDstPoints(,) As Double
 
         Dim dDstPartConc(,,) As Double
         Dim dDstTempLiq(,) As Double
-        Dim dDstZTempLiq(,,) As Double
+        Dim dDstW(,,) As Double
         Dim dDstTempSol(,) As Double
-        Dim dDstZTempSol(,,) As Double
+        Dim dDstCs(,,) As Double
         Dim dDstTempWall(,) As Double
 
         Try
@@ -649,15 +649,15 @@ Partial Public Class Liq_Layer
                                             nComps = ControlContext.Componentlist.Components.Count
 
                                             'Grab all values from both phases
-                                            ReDim dDstL(nOldNum, 2)
-                                            ReDim dDstZ(nNewNum, 2)
+                                            ReDim dSrcPoints(nOldNum, 2)
+                                            ReDim dDstPoints(nNewNum, 2)
                                             ReDim dSrcPartConc(nOldNum, nComps, 2)
                                             ReDim dDstPartConc(nNewNum, nComps, 2)
-                                            ReDim dSrcDTempLiq(nOldNum, nComps, 2)
-                                            ReDim dDstZTempSol(nNewNum, nComps, 2)
-                                            ReDim dSrcTempLiq(nOldNum, nComps, 2)
-                                            ReDim dDstZTempLiq(nNewNum, nComps, 2)
-                                            ReDim dSrc(nOldNum, 2)
+                                            ReDim dSrcCs(nOldNum, nComps, 2)
+                                            ReDim dDstCs(nNewNum, nComps, 2)
+                                            ReDim dSrcW(nOldNum, nComps, 2)
+                                            ReDim dDstW(nNewNum, nComps, 2)
+                                            ReDim dSrcTempLiq(nOldNum, 2)
                                             ReDim dDstTempLiq(nNewNum, 2)
                                             ReDim dSrcTempSol(nOldNum, 2)
                                             ReDim dDstTempSol(nNewNum, 2)
@@ -675,8 +675,8 @@ Partial Public Class Liq_Layer
                                             'First update the values to the base (and peturb)
                                             For i = 1 To nOldNum
                                                 If Not bTforNonIso Then
-                                                    dSrc(i, 1) = ControlContext.Tl(i).Value("BaseUnits")
-                                                    dSrc(i, 2) = ControlContext.Tl(i).Derivative
+                                                    dSrcTempLiq(i, 1) = ControlContext.Tl(i).Value("BaseUnits")
+                                                    dSrcTempLiq(i, 2) = ControlContext.Tl(i).Derivative
                                                     dSrcTempSol(i, 1) = ControlContext.Ts(i).Value("BaseUnits")
                                                     dSrcTempSol(i, 2) = ControlContext.Ts(i).Derivative
                                                     If bWforNonAdiabatic Then
@@ -694,11 +694,11 @@ Partial Public Class Liq_Layer
                                                     ' W and Cs are read for nodes 1 to nOldNum-1 only;
                                                     ' the last node has none.
                                                     If i < nOldNum Then
-                                                        dSrcTempLiq(i, j, 1) = ControlContext.W(i, compound).Value("BaseUnits")
-                                                        dSrcTempLiq(i, j, 2) = ControlContext.W(i, compound).Derivative
+                                                        dSrcW(i, j, 1) = ControlContext.W(i, compound).Value("BaseUnits")
+                                                        dSrcW(i, j, 2) = ControlContext.W(i, compound).Derivative
                                                         If bKsforSolidModels Then
-                                                            dSrcDTempLiq(i, j, 1) = ControlContext.Cs(i, compound).Value("BaseUnits")
-                                                            dSrcDTempLiq(i, j, 2) = ControlContext.Cs(i, compound).Derivative
+                                                            dSrcCs(i, j, 1) = ControlContext.Cs(i, compound).Value("BaseUnits")
+                                                            dSrcCs(i, j, 2) = ControlContext.Cs(i, compound).Derivative
                                                         End If
                                                     End If
                                                 Next compound
@@ -710,16 +710,16 @@ Partial Public Class Liq_Layer
                                             'Interpolate new values
                                             If Not bTforNonIso Then
                                                 For i = 1 To nOldNum
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrc(i, 1)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcTempLiq(i, 1)
                                                 Next i
                                                 For i = 1 To nNewNum
                                                     If i = 1 Then
                                                         ' The ends are set exactly, not computed, so they
                                                         ' match the first and last knot with no rounding.
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum Then
-                                                        dDstZ(i, 1) = nOldNum
+                                                        dDstPoints(i, 1) = nOldNum
                                                     Else
                                                         ' Maps new node i onto the old node numbering so
                                                         ' that both ends line up with the old ends. With 20
@@ -727,168 +727,168 @@ Partial Public Class Liq_Layer
                                                         ' 2.111, so new node 2 sits at old position 3.111.
                                                         ' "/" is floating-point division here. nNewNum is at
                                                         ' least 5, so the divisor is never zero.
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                     End If
                                                 Next i
-                                                ' Results are read from column 2 of dDstZ. If
+                                                ' Results are read from column 2 of dDstPoints. If
                                                 ' CubicSpline returns False, the destination keeps
                                                 ' the zeros from ReDim, and those zeros are still
                                                 ' written back below.
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum
-                                                        dDstTempLiq(i, 1) = dDstZ(i, 2)
+                                                        dDstTempLiq(i, 1) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 For i = 1 To nOldNum
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrc(i, 2)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcTempLiq(i, 2)
                                                 Next i
                                                 For i = 1 To nNewNum
                                                     If i = 1 Then
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum Then
-                                                        dDstZ(i, 1) = nOldNum
+                                                        dDstPoints(i, 1) = nOldNum
                                                     Else
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                     End If
                                                 Next i
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum
-                                                        dDstTempLiq(i, 2) = dDstZ(i, 2)
+                                                        dDstTempLiq(i, 2) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 For i = 1 To nOldNum
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrcTempSol(i, 1)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcTempSol(i, 1)
                                                 Next i
                                                 For i = 1 To nNewNum
                                                     If i = 1 Then
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum Then
-                                                        dDstZ(i, 1) = nOldNum
+                                                        dDstPoints(i, 1) = nOldNum
                                                     Else
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                     End If
                                                 Next i
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum
-                                                        dDstTempSol(i, 1) = dDstZ(i, 2)
+                                                        dDstTempSol(i, 1) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 For i = 1 To nOldNum
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrcTempSol(i, 2)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcTempSol(i, 2)
                                                 Next i
                                                 For i = 1 To nNewNum
                                                     If i = 1 Then
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum Then
-                                                        dDstZ(i, 1) = nOldNum
+                                                        dDstPoints(i, 1) = nOldNum
                                                     Else
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                     End If
                                                 Next i
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum
-                                                        dDstTempSol(i, 2) = dDstZ(i, 2)
+                                                        dDstTempSol(i, 2) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 If bWforNonAdiabatic Then
                                                     For i = 1 To nOldNum
-                                                        dDstL(i, 1) = i
-                                                        dDstL(i, 2) = dSrcTempWall(i, 1)
+                                                        dSrcPoints(i, 1) = i
+                                                        dSrcPoints(i, 2) = dSrcTempWall(i, 1)
                                                     Next i
                                                     For i = 1 To nNewNum
                                                         If i = 1 Then
-                                                            dDstZ(i, 1) = 1
+                                                            dDstPoints(i, 1) = 1
                                                         ElseIf i = nNewNum Then
-                                                            dDstZ(i, 1) = nOldNum
+                                                            dDstPoints(i, 1) = nOldNum
                                                         Else
-                                                            dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                            dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                         End If
                                                     Next i
-                                                    If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                    If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                         For i = 1 To nNewNum
-                                                            dDstTempWall(i, 1) = dDstZ(i, 2)
+                                                            dDstTempWall(i, 1) = dDstPoints(i, 2)
                                                         Next i
                                                     End If
 
                                                     For i = 1 To nOldNum
-                                                        dDstL(i, 1) = i
-                                                        dDstL(i, 2) = dSrcTempWall(i, 2)
+                                                        dSrcPoints(i, 1) = i
+                                                        dSrcPoints(i, 2) = dSrcTempWall(i, 2)
                                                     Next i
                                                     For i = 1 To nNewNum
                                                         If i = 1 Then
-                                                            dDstZ(i, 1) = 1
+                                                            dDstPoints(i, 1) = 1
                                                         ElseIf i = nNewNum Then
-                                                            dDstZ(i, 1) = nOldNum
+                                                            dDstPoints(i, 1) = nOldNum
                                                         Else
-                                                            dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                            dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                         End If
                                                     Next i
-                                                    If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                    If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                         For i = 1 To nNewNum
-                                                            dDstTempWall(i, 2) = dDstZ(i, 2)
+                                                            dDstTempWall(i, 2) = dDstPoints(i, 2)
                                                         Next i
                                                     End If
                                                 End If
                                             End If
 
                                             For k = 1 To nComps
-                                                ReDim dDstL(nOldNum, 2)
+                                                ReDim dSrcPoints(nOldNum, 2)
                                                 For i = 1 To nOldNum
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrcPartConc(i, k, 1)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcPartConc(i, k, 1)
                                                 Next i
                                                 For i = 1 To nNewNum
                                                     If i = 1 Then
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum Then
-                                                        dDstZ(i, 1) = nOldNum
+                                                        dDstPoints(i, 1) = nOldNum
                                                     Else
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                     End If
                                                 Next i
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum
-                                                        dDstPartConc(i, k, 1) = dDstZ(i, 2)
+                                                        dDstPartConc(i, k, 1) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 For i = 1 To nOldNum
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrcPartConc(i, k, 2)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcPartConc(i, k, 2)
                                                 Next i
                                                 For i = 1 To nNewNum
                                                     If i = 1 Then
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum Then
-                                                        dDstZ(i, 1) = nOldNum
+                                                        dDstPoints(i, 1) = nOldNum
                                                     Else
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 1) / (nNewNum - 1) * (i - 1)
                                                     End If
                                                 Next i
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum
-                                                        dDstPartConc(i, k, 2) = dDstZ(i, 2)
+                                                        dDstPartConc(i, k, 2) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 ' CubicSpline takes every row as a point, so W and Cs get only nOldNum-1 rows.
-                                                ReDim dDstL(nOldNum - 1, 2)
+                                                ReDim dSrcPoints(nOldNum - 1, 2)
                                                 For i = 1 To nOldNum - 1
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrcTempLiq(i, k, 1)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcW(i, k, 1)
                                                 Next i
                                                 For i = 1 To nNewNum - 1
                                                     If i = 1 Then
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum - 1 Then
-                                                        dDstZ(i, 1) = nOldNum - 1
+                                                        dDstPoints(i, 1) = nOldNum - 1
                                                     Else
                                                         ' W and Cs exist on one point fewer than the nodes,
                                                         ' so this grid has nNewNum-1 points and steps by
@@ -896,70 +896,70 @@ Partial Public Class Liq_Layer
                                                         ' nodes there are 9 points, the step is 18/8 = 2.25,
                                                         ' and point 9 lands on 19. nNewNum is at least 5, so
                                                         ' nNewNum-2 is at least 3.
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
                                                     End If
                                                 Next i
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum - 1
-                                                        dDstZTempLiq(i, k, 1) = dDstZ(i, 2)
+                                                        dDstW(i, k, 1) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 For i = 1 To nOldNum - 1
-                                                    dDstL(i, 1) = i
-                                                    dDstL(i, 2) = dSrcTempLiq(i, k, 2)
+                                                    dSrcPoints(i, 1) = i
+                                                    dSrcPoints(i, 2) = dSrcW(i, k, 2)
                                                 Next i
                                                 For i = 1 To nNewNum - 1
                                                     If i = 1 Then
-                                                        dDstZ(i, 1) = 1
+                                                        dDstPoints(i, 1) = 1
                                                     ElseIf i = nNewNum - 1 Then
-                                                        dDstZ(i, 1) = nOldNum - 1
+                                                        dDstPoints(i, 1) = nOldNum - 1
                                                     Else
-                                                        dDstZ(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
+                                                        dDstPoints(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
                                                     End If
                                                 Next i
-                                                If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                     For i = 1 To nNewNum
-                                                        dDstZTempLiq(i, k, 2) = dDstZ(i, 2)
+                                                        dDstW(i, k, 2) = dDstPoints(i, 2)
                                                     Next i
                                                 End If
 
                                                 If bKsforSolidModels Then
                                                     For i = 1 To nOldNum - 1
-                                                        dDstL(i, 1) = i
-                                                        dDstL(i, 2) = dSrcDTempLiq(i, k, 1)
+                                                        dSrcPoints(i, 1) = i
+                                                        dSrcPoints(i, 2) = dSrcCs(i, k, 1)
                                                     Next i
                                                     For i = 1 To nNewNum - 1
                                                         If i = 1 Then
-                                                            dDstZ(i, 1) = 1
+                                                            dDstPoints(i, 1) = 1
                                                         ElseIf i = nNewNum - 1 Then
-                                                            dDstZ(i, 1) = nOldNum - 1
+                                                            dDstPoints(i, 1) = nOldNum - 1
                                                         Else
-                                                            dDstZ(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
+                                                            dDstPoints(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
                                                         End If
                                                     Next i
-                                                    If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                    If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                         For i = 1 To nNewNum - 1
-                                                            dDstZTempSol(i, k, 1) = dDstZ(i, 2)
+                                                            dDstCs(i, k, 1) = dDstPoints(i, 2)
                                                         Next i
                                                     End If
 
                                                     For i = 1 To nOldNum - 1
-                                                        dDstL(i, 1) = i
-                                                        dDstL(i, 2) = dSrcDTempLiq(i, k, 2)
+                                                        dSrcPoints(i, 1) = i
+                                                        dSrcPoints(i, 2) = dSrcCs(i, k, 2)
                                                     Next i
                                                     For i = 1 To nNewNum - 1
                                                         If i = 1 Then
-                                                            dDstZ(i, 1) = 1
+                                                            dDstPoints(i, 1) = 1
                                                         ElseIf i = nNewNum - 1 Then
-                                                            dDstZ(i, 1) = nOldNum - 1
+                                                            dDstPoints(i, 1) = nOldNum - 1
                                                         Else
-                                                            dDstZ(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
+                                                            dDstPoints(i, 1) = 1 + (nOldNum - 2) / (nNewNum - 2) * (i - 1)
                                                         End If
                                                     Next i
-                                                    If ADSIMShared.General.CubicSpline(dDstL, dDstZ) Then
+                                                    If ADSIMShared.General.CubicSpline(dSrcPoints, dDstPoints) Then
                                                         For i = 1 To nNewNum - 1
-                                                            dDstZTempSol(i, k, 2) = dDstZ(i, 2)
+                                                            dDstCs(i, k, 2) = dDstPoints(i, 2)
                                                         Next i
                                                     End If
                                                 End If
@@ -1006,13 +1006,13 @@ Partial Public Class Liq_Layer
                                                     ' Same rule as when reading: the last new node gets
                                                     ' no W or Cs.
                                                     If i < nNewNum Then
-                                                        ControlContext.W(i, compound).Value("BaseUnits") = dDstZTempLiq(i, j, 1)
+                                                        ControlContext.W(i, compound).Value("BaseUnits") = dDstW(i, j, 1)
                                                         ControlContext.W(i, compound).Spec = ControlContext.W(1, compound).Spec
-                                                        ControlContext.W(i, compound).Derivative = dDstZTempLiq(i, j, 2)
+                                                        ControlContext.W(i, compound).Derivative = dDstW(i, j, 2)
                                                         If bKsforSolidModels Then
-                                                            ControlContext.Cs(i, compound).Value("BaseUnits") = dDstZTempSol(i, j, 1)
+                                                            ControlContext.Cs(i, compound).Value("BaseUnits") = dDstCs(i, j, 1)
                                                             ControlContext.Cs(i, compound).Spec = ControlContext.Cs(1, compound).Spec
-                                                            ControlContext.Cs(i, compound).Derivative = dDstZTempSol(i, j, 2)
+                                                            ControlContext.Cs(i, compound).Derivative = dDstCs(i, j, 2)
                                                         End If
                                                     End If
                                                 Next compound
