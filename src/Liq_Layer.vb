@@ -540,9 +540,9 @@ Partial Public Class Liq_Layer
         Dim nComps As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim bTforNonIso As Boolean
+        Dim bIsothermal As Boolean
         Dim bWforNonAdiabatic As Boolean
-        Dim bKsforSolidModels As Boolean
+        Dim bFluidFilm As Boolean
         Dim iButton As Short
         Dim mActiveNodeHandle As frmNodeHandle
 
@@ -665,16 +665,16 @@ Partial Public Class Liq_Layer
                                             ReDim dDstTempWall(nNewNum, 2)
 
                                             'Check for Isothermal or Adiabatic
-                                            bTforNonIso = ControlContext.energy_balance_type.Value Like "Isothermal"
+                                            bIsothermal = ControlContext.energy_balance_type.Value Like "Isothermal"
                                             ' Wall temperatures are handled only for a
                                             ' non-isothermal balance with a "Rigorous" wall model.
-                                            bWforNonAdiabatic = Not bTforNonIso And ControlContext.Wall_EB_Type.Value Like "Rigorous"
+                                            bWforNonAdiabatic = Not bIsothermal And ControlContext.Wall_EB_Type.Value Like "Rigorous"
                                             ' Cs is handled only when the film model is "Fluid".
-                                            bKsforSolidModels = ControlContext.Film_Model.Value Like "Fluid"
+                                            bFluidFilm = ControlContext.Film_Model.Value Like "Fluid"
 
                                             'First update the values to the base (and peturb)
                                             For i = 1 To nOldNum
-                                                If Not bTforNonIso Then
+                                                If Not bIsothermal Then
                                                     dSrcTempLiq(i, 1) = ControlContext.Tl(i).Value("BaseUnits")
                                                     dSrcTempLiq(i, 2) = ControlContext.Tl(i).Derivative
                                                     dSrcTempSol(i, 1) = ControlContext.Ts(i).Value("BaseUnits")
@@ -696,7 +696,7 @@ Partial Public Class Liq_Layer
                                                     If i < nOldNum Then
                                                         dSrcW(i, j, 1) = ControlContext.W(i, compound).Value("BaseUnits")
                                                         dSrcW(i, j, 2) = ControlContext.W(i, compound).Derivative
-                                                        If bKsforSolidModels Then
+                                                        If bFluidFilm Then
                                                             dSrcCs(i, j, 1) = ControlContext.Cs(i, compound).Value("BaseUnits")
                                                             dSrcCs(i, j, 2) = ControlContext.Cs(i, compound).Derivative
                                                         End If
@@ -708,7 +708,7 @@ Partial Public Class Liq_Layer
                                             ControlContext.Application.Msg("Interpolating new values...")
                                             System.Windows.Forms.Application.DoEvents()
                                             'Interpolate new values
-                                            If Not bTforNonIso Then
+                                            If Not bIsothermal Then
                                                 For i = 1 To nOldNum
                                                     dSrcPoints(i, 1) = i
                                                     dSrcPoints(i, 2) = dSrcTempLiq(i, 1)
@@ -924,7 +924,7 @@ Partial Public Class Liq_Layer
                                                     Next i
                                                 End If
 
-                                                If bKsforSolidModels Then
+                                                If bFluidFilm Then
                                                     For i = 1 To nOldNum - 1
                                                         dSrcPoints(i, 1) = i
                                                         dSrcPoints(i, 2) = dSrcCs(i, k, 1)
@@ -980,7 +980,7 @@ Partial Public Class Liq_Layer
                                             System.Windows.Forms.Application.DoEvents()
 
                                             For i = 1 To nNewNum
-                                                If Not bTforNonIso Then
+                                                If Not bIsothermal Then
                                                     ControlContext.Tl(i).Value("BaseUnits") = dDstTempLiq(i, 1)
                                                     ' Each new node takes its spec from node 1, whatever
                                                     ' spec the old node at that position had.
@@ -1009,7 +1009,7 @@ Partial Public Class Liq_Layer
                                                         ControlContext.W(i, compound).Value("BaseUnits") = dDstW(i, j, 1)
                                                         ControlContext.W(i, compound).Spec = ControlContext.W(1, compound).Spec
                                                         ControlContext.W(i, compound).Derivative = dDstW(i, j, 2)
-                                                        If bKsforSolidModels Then
+                                                        If bFluidFilm Then
                                                             ControlContext.Cs(i, compound).Value("BaseUnits") = dDstCs(i, j, 1)
                                                             ControlContext.Cs(i, compound).Spec = ControlContext.Cs(1, compound).Spec
                                                             ControlContext.Cs(i, compound).Derivative = dDstCs(i, j, 2)
