@@ -499,7 +499,7 @@ Partial Public Class Liq_Layer
 
     'UPGRADE_WARNING: Event stbOption.SelectedIndexChanged may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
     Private Sub stbOption_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles stbOption.SelectedIndexChanged
-        Static iLastControl As Short = stbOption.SelectedIndex
+        Static iLastTab As Short = stbOption.SelectedIndex
 
         With stbOption
             ' Switching tabs resets the help topic to the tab's own topic and drops any control
@@ -516,7 +516,7 @@ Partial Public Class Liq_Layer
             End Select
         End With
 
-        iLastControl = stbOption.SelectedIndex
+        iLastTab = stbOption.SelectedIndex
 
     End Sub
 
