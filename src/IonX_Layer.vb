@@ -336,14 +336,14 @@ Imports SYBEREN.UserControlBase
                                         ' node 1 to all nodes. 1 resamples the current profiles
                                         ' onto the new nodes. 2 cancels and puts the stored value
                                         ' back in the box.
-                                        If ButtonPressed = 0 Then
+                                        If ButtonPressed = ADSIMShared.commands.ocafOneToAll Then
                                             ControlContext.DisableIncrementalUpdate()
                                             objParent.Value = CShort(txtOption(Index).Text)
                                             ControlContext.EnableIncrementalUpdate()
                                             ' This makes the same node-1-to-all copy as the
                                             ' Initialize button, so no old profile is kept.
                                             ControlContext.Initialize_Unit()
-                                        ElseIf ButtonPressed = 1 Then
+                                        ElseIf ButtonPressed = ADSIMShared.commands.ocafInterpolate Then
                                             ' the following code is adding the logic for copying old values into new ones and adding all of the nodes
                                             'get old values
                                             ControlContext.Application.Msg("Obtaining current values...")
@@ -608,7 +608,7 @@ Imports SYBEREN.UserControlBase
                                                     End If
                                                 Next
                                             Next
-                                        ElseIf ButtonPressed = 2 Then
+                                        ElseIf ButtonPressed = ADSIMShared.commands.ocafCancel Then
                                             ' The text goes back to the stored count, and nothing
                                             ' in the model is changed.
                                             txtOption(Index).Text = objParent.Value
