@@ -76,11 +76,11 @@ Partial Public Class Gas_Layer
             ' resolved variable that is read and written below.
             tempptr = Flowsheet.Resolve(Me.ControlContext.GetPath & "." & txtOption(Index).Tag) 'assumes Option Tag Is also the Variable Name
             Select Case KeyAscii
-                Case 27
+                Case Keys.Escape
                     ' Escape discards the edit and shows the stored value again.
                     txtOption(Index).Text = tempptr.Value
                     KeyAscii = 0
-                Case 13
+                Case Keys.Enter
                     ' Input is accepted only if IsNumeric passes and it contains no ".". A value
                     ' such as "-3" passes here and is then rejected by the minimum check. A number
                     ' beyond the Short range makes CShort throw, and the Catch block reports it.
