@@ -128,7 +128,7 @@ Partial Public Class Gas_Layer
                                     ButtonPressed = frmTemp.ButtonPressed
                                     frmTemp.Dispose()
                                     frmTemp = Nothing
-                                    If ButtonPressed = 0 Then
+                                    If ButtonPressed = commands.ocafOneToAll Then
                                         ' Incremental updates are off only around the count
                                         ' assignment, and are turned back on before the unit is
                                         ' reinitialized.
@@ -138,7 +138,7 @@ Partial Public Class Gas_Layer
                                         ' Reinitializing after the count change rebuilds the
                                         ' unit's profiles instead of carrying the old ones over.
                                         Me.ControlContext.Initialize_Unit()
-                                    ElseIf ButtonPressed = 1 Then ' if you chose to keep previous results
+                                    ElseIf ButtonPressed = commands.ocafInterpolate Then ' if you chose to keep previous results
                                         Me.ControlContext.Application.Msg("Obtaining current values...")
                                         System.Windows.Forms.Application.DoEvents()
                                         ' NN_a is read from the variable before it is changed, so
@@ -845,7 +845,7 @@ Partial Public Class Gas_Layer
                                                 End If
                                             Next Component
                                         Next k
-                                    ElseIf ButtonPressed = 2 Then
+                                    ElseIf ButtonPressed = commands.ocafCancel Then
                                         ' Cancelling restores the displayed value. The stored
                                         ' count is left unchanged.
                                         txtOption(Index).Text = tempptr.Value
