@@ -28,8 +28,8 @@ Partial Public Class Gas_Layer
         Dim ComP As Integer
         Dim SolidComP As Integer
         Dim IsothermalS As Boolean
-        Dim IsothermalSolid As Boolean
-        Dim RigorGas As Boolean
+        Dim RigorousWall As Boolean
+        Dim HeteroSolids As Boolean
         Dim Kinetic_MacroMicro As Boolean
         Dim MomentumBalType As Boolean
         Dim FB_Drag As Boolean
@@ -186,15 +186,15 @@ Partial Public Class Gas_Layer
                                         ' so the three stages stay in step. If a condition changes
                                         ' in one stage, it must change in all three.
                                         IsothermalS = Me.ControlContext.energy_balance_type.Value Like "Isothermal"
-                                        IsothermalSolid = Not IsothermalS And Me.ControlContext.Wall_EB_Type.Value Like "Rigorous"
-                                        RigorGas = Me.ControlContext.Reaction_Type.Value Like "Heterogenous" And Me.ControlContext.Solids_Present.Value Like "Yes"
+                                        RigorousWall = Not IsothermalS And Me.ControlContext.Wall_EB_Type.Value Like "Rigorous"
+                                        HeteroSolids = Me.ControlContext.Reaction_Type.Value Like "Heterogenous" And Me.ControlContext.Solids_Present.Value Like "Yes"
                                         ' The Csol arrays get a zero-width component dimension by
                                         ' default, so they exist even when no solid data is
-                                        ' copied. They are widened only when RigorGas is set and
+                                        ' copied. They are widened only when HeteroSolids is set and
                                         ' there are solid components.
                                         ReDim Csol_thing(NN_a, 0, 2)
                                         ReDim Csol_chi(NN, 0, 2)
-                                        If RigorGas And SolidComP > 0 Then
+                                        If HeteroSolids And SolidComP > 0 Then
                                             ReDim Csol_thing(NN_a, SolidComP, 2)
                                             ReDim Csol_chi(NN, SolidComP, 2)
                                         End If
@@ -226,7 +226,7 @@ Partial Public Class Gas_Layer
                                                 Ts_thing(k) = Me.ControlContext.Ts(k).Value("BaseUnits") 'Solid temperature
                                                 TsX_thing(k, 1) = Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Value("BaseUnits")
                                                 TsX_thing(k, 2) = Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Derivative
-                                                If IsothermalSolid Then
+                                                If RigorousWall Then
                                                     Tw_thing(k) = Me.ControlContext.Tw(k).Value("BaseUnits")
                                                     TwX_thing(k, 1) = Me.ControlContext.Wall_EB(1).Tw(1).X(k).Value("BaseUnits")
                                                     TwX_thing(k, 2) = Me.ControlContext.Wall_EB(1).Tw(1).X(k).Derivative
@@ -279,7 +279,7 @@ Partial Public Class Gas_Layer
                                             i = 0
                                             For Each Component In Me.ControlContext.SolidComponentList.Components
                                                 i = i + 1
-                                                If RigorGas Then
+                                                If HeteroSolids Then
                                                     Csol_thing(k, i, 1) = Me.ControlContext.Csol(k, Component).Value("BaseUnits")
                                                     Csol_thing(k, i, 2) = Me.ControlContext.Csol(k, Component).Derivative
                                                 End If
@@ -433,7 +433,7 @@ Partial Public Class Gas_Layer
                                                     TsX_chi(k, 2) = p_Chi(k, 2)
                                                 Next
                                             End If
-                                            If IsothermalSolid Then
+                                            If RigorousWall Then
                                                 For k = 1 To NN_a
                                                     P_Thing(k, 1) = k
                                                     P_Thing(k, 2) = Tw_thing(k)
@@ -710,11 +710,11 @@ Partial Public Class Gas_Layer
                                             End If
                                         Next j
 
-                                        ' Solid component profiles are remapped only when RigorGas
+                                        ' Solid component profiles are remapped only when HeteroSolids
                                         ' is set. Otherwise the Csol arrays stay at zero and are
                                         ' not written back.
                                         For j = 1 To SolidComP
-                                            If RigorGas Then
+                                            If HeteroSolids Then
                                                 For k = 1 To NN_a
                                                     P_Thing(k, 1) = k
                                                     P_Thing(k, 2) = Csol_thing(k, j, 1)
@@ -787,7 +787,7 @@ Partial Public Class Gas_Layer
                                                 Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Value("BaseUnits") = TsX_chi(k, 1)
                                                 Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Spec = Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(1).Spec
                                                 Me.ControlContext.Solid_Energy_Balance(1).Ts(1).X(k).Derivative = TsX_chi(k, 2)
-                                                If IsothermalSolid Then
+                                                If RigorousWall Then
                                                     Me.ControlContext.Tw(k).Value("BaseUnits") = Tw_chi(k)
                                                     Me.ControlContext.Tw(k).Spec = Me.ControlContext.Tw(1).Spec
                                                     Me.ControlContext.Wall_EB(1).Tw(1).X(k).Value("BaseUnits") = TwX_chi(k, 1)
@@ -838,7 +838,7 @@ Partial Public Class Gas_Layer
                                             i = 0
                                             For Each Component In Me.ControlContext.SolidComponentList.Components
                                                 i = i + 1
-                                                If RigorGas Then
+                                                If HeteroSolids Then
                                                     Me.ControlContext.Csol(k, Component).Value("BaseUnits") = Csol_chi(k, i, 1)
                                                     Me.ControlContext.Csol(k, Component).Spec = Me.ControlContext.Csol(1, Component).Spec
                                                     Me.ControlContext.Csol(k, Component).Derivative = Csol_chi(k, i, 2)
