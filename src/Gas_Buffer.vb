@@ -49,8 +49,8 @@ Imports System.Windows.Forms
     Private Sub EnableControls()
         ' Shape only applies when the heat effect is not adiabatic. Option Compare Text makes this
         ' Like match case-insensitive, and with no wildcards it must match the whole text.
-        cboOption(CShort(3)).Enabled = Not cboOption(CShort(2)).Text Like "adiabatic"
-        lblOption(CShort(3)).Enabled = cboOption(CShort(3)).Enabled
+        cboOption(3).Enabled = Not cboOption(2).Text Like "adiabatic"
+        lblOption(3).Enabled = cboOption(3).Enabled
     End Sub
 
     Private Sub LoadValues()
