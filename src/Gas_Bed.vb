@@ -303,7 +303,7 @@ Partial Public Class Gas_Bed
         Dim Index As Short = txtOption.GetIndex(eventSender)
         ' Leaving the box replays Enter, so a typed value is validated and stored even without
         ' pressing Enter.
-        txtOption_KeyPress(txtOption(Index), New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        txtOption_KeyPress(txtOption(Index), New System.Windows.Forms.KeyPressEventArgs(Chr(System.Windows.Forms.Keys.Return)))
     End Sub
 
     Private Sub Gas_Bed_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
