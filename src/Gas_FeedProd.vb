@@ -47,30 +47,22 @@ Partial Public Class Gas_FeedProd
 		
 		Try
             Dim value As Object
-			Dim obj_Combobox As ComboBox
-			Dim obj_Object As ComboBox
 			
 			value = Flowsheet.Resolve(ControlContext.GetPath & "." & cboModelType.Tag)
-			obj_Combobox = cboModelType
-			LoadValidValues(obj_Combobox, value)
-			cboModelType = obj_Combobox
+			LoadValidValues(cboModelType, value)
 			
 			value = Flowsheet.Resolve(ControlContext.GetPath & "." & cboFlowBaseUnitType.Tag)
-			obj_Combobox = cboFlowBaseUnitType
-			LoadValidValues(obj_Combobox, value)
-			cboFlowBaseUnitType = obj_Combobox
+			LoadValidValues(cboFlowBaseUnitType, value)
 			
 			value = Nothing
 			
-			obj_Object = cboReporting
-			obj_Object.Items.Clear()
-			obj_Object.Items.Add("True")
-			obj_Object.Items.Add("False")
-			obj_Object.Text = Flowsheet.Global.Reporting.Value
+			cboReporting.Items.Clear()
+			cboReporting.Items.Add("True")
+			cboReporting.Items.Add("False")
+			cboReporting.Text = Flowsheet.Global.Reporting.Value
 			' The Report button is enabled only while reporting is on. If the stored value cannot
 			' convert to Boolean, the exception goes to DisplayError.
-			cmdMain(1).Enabled = CBool(obj_Object.Text)
-			obj_Object = Nothing
+			cmdMain(1).Enabled = CBool(cboReporting.Text)
 		Catch
 			DisplayError("LoadValues")
 			Exit Sub
