@@ -114,7 +114,6 @@ Imports ADSIMShared
 		Try
 
 			Dim oStream As Object
-			Dim oBase As Object
 			Dim sControlContext As String
 			Dim bIsSourceConnected As Boolean
 			Dim bIsDestinationConnected As Boolean
@@ -126,28 +125,26 @@ Imports ADSIMShared
 
 			For Each oStream In Flowsheet.Streams
 
-				oBase = oStream
-
 				' Option Compare Text makes every Like here case-insensitive. The path is also
 				' used as a pattern, so a *, ?, # or [ in a path acts as a wildcard.
-				If oBase.TypeName Like "gas_Material_Connection" Then
+				If oStream.TypeName Like "gas_Material_Connection" Then
 
-					If oBase.InputConnected Then
+					If oStream.InputConnected Then
 						' A stream whose input port sits on this block gets its source unit type
 						' set to this block's model type. The output side sets the destination
 						' unit type in the same way.
-						If oBase.InputBlockPort.Parent.GetPath Like sControlContext Then
-							If Not (oBase.Source_Unit_Type.Value Like ControlContext.Model_Type.Value) Then
-								oBase.Source_Unit_Type.Value = ControlContext.Model_Type.Value
+						If oStream.InputBlockPort.Parent.GetPath Like sControlContext Then
+							If Not (oStream.Source_Unit_Type.Value Like ControlContext.Model_Type.Value) Then
+								oStream.Source_Unit_Type.Value = ControlContext.Model_Type.Value
 							End If
 							bIsDestinationConnected = True
 						End If
 					End If
 
-					If oBase.OutputConnected Then
-						If oBase.OutputBlockPort.Parent.GetPath Like sControlContext Then
-							If Not (oBase.Destination_Unit_Type.Value Like ControlContext.Model_Type.Value) Then
-								oBase.Destination_Unit_Type.Value = ControlContext.Model_Type.Value
+					If oStream.OutputConnected Then
+						If oStream.OutputBlockPort.Parent.GetPath Like sControlContext Then
+							If Not (oStream.Destination_Unit_Type.Value Like ControlContext.Model_Type.Value) Then
+								oStream.Destination_Unit_Type.Value = ControlContext.Model_Type.Value
 							End If
 							bIsSourceConnected = True
 						End If
