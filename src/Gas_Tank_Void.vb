@@ -53,15 +53,15 @@ Public Class Gas_Tank_Void
                 ' to resolve the item.
                 LoadValidValues(cbo, Flowsheet.Resolve(ControlContext.GetPath() & "." & cbo.Tag))
             Next
-            Dim StreamPath As String = ""
-            Dim MaxMolarFlow As Double = -999999
+            Dim VapourComponent As String = ""
+            Dim MaxConcentration As Double = -999999
             ' Picks the component with the largest Y in kmol/kmol. On ties the first one listed
-            ' wins. If there are no components, StreamPath stays empty and the next loop does
+            ' wins. If there are no components, VapourComponent stays empty and the next loop does
             ' nothing.
             For Each comp In ControlContext.Componentlist.Components
-                If ControlContext.Y(comp).Value("kmol/kmol") > MaxMolarFlow Then
-                    MaxMolarFlow = ControlContext.Y(comp).Value("kmol/kmol")
-                    StreamPath = CStr(comp)
+                If ControlContext.Y(comp).Value("kmol/kmol") > MaxConcentration Then
+                    MaxConcentration = ControlContext.Y(comp).Value("kmol/kmol")
+                    VapourComponent = CStr(comp)
                 End If
             Next
 
@@ -75,7 +75,7 @@ Public Class Gas_Tank_Void
                 ' Under Option Compare Text this match ignores case, so the component names need
                 ' not agree in case.
                 Select Case comp
-                    Case StreamPath
+                    Case VapourComponent
                         If LCase(ControlContext.Y(comp).Spec) <> "free" Then
                             ControlContext.Y(comp).Spec = "Free"
                         End If
