@@ -61,16 +61,16 @@ Partial Public Class Gas_Int
 			Dim Layer As Integer
 			
 			Dim dblNotionalVolume As Double
-			Dim dblNumberInParallel As Integer
+			Dim intNumberInParallel As Integer
 			
 			dblNotionalVolume = 0
-			dblNumberInParallel = 0
+			intNumberInParallel = 0
 			
 			Dim bExit As Boolean
 			
 			For Each Block In Flowsheet.Blocks
 				If Block.TypeName Like "gas_bed" Then
-					dblNumberInParallel = dblNumberInParallel + 1
+					intNumberInParallel = intNumberInParallel + 1
 					For Layer = 1 To Block.Number_Layers.Value
 						With Block.layer(Layer)
 							' Adds each layer's void volume: (Ei + Ep*(1 - Ei)) times bed height
@@ -82,13 +82,13 @@ Partial Public Class Gas_Int
 				End If
 			Next
 			
-			If dblNumberInParallel > 0 Then
+			If intNumberInParallel > 0 Then
 				
 				bExit = False
 				
 				' A single bed means a single train, so the summed volume is used without
 				' prompting.
-				If dblNumberInParallel > 1 Then
+				If intNumberInParallel > 1 Then
 					
 					Dim sMsg As String
 					sMsg = ""
