@@ -94,12 +94,12 @@ Partial Public Class IonX_Int
         Dim TheStream As Object
         Dim InStreamSet As Boolean
         Dim OutStreamSet As Boolean
-        Dim CycGroundingContext As String
+        Dim BlockPath As String
 
         InStreamSet = 0
         OutStreamSet = 0
 
-        CycGroundingContext = ControlContext.GetPath
+        BlockPath = ControlContext.GetPath
 
         For	Each TheStream In  ControlContext.Application.Simulation.Flowsheet.Streams
             With TheStream
@@ -111,7 +111,7 @@ Partial Public Class IonX_Int
                         ' are updated; the loop ends once both are set. Like runs
                         ' case-insensitively under Option Compare Text, so wildcard characters in
                         ' a path or model type would act as patterns.
-                        If .InputBlockPort.Parent.GetPath Like CycGroundingContext Then
+                        If .InputBlockPort.Parent.GetPath Like BlockPath Then
                             If Not .Source_Unit_Type.Value Like ControlContext.Model_Type.Value Then _
                             .Source_Unit_Type.Value = ControlContext.Model_Type.Value
                             InStreamSet = 1
@@ -120,7 +120,7 @@ Partial Public Class IonX_Int
                     End If
 
                     If .OutputConnected And Not OutStreamSet Then
-                        If .OutputBlockPort.Parent.GetPath Like CycGroundingContext Then
+                        If .OutputBlockPort.Parent.GetPath Like BlockPath Then
                             If Not .Destination_Unit_Type.Value Like ControlContext.Model_Type.Value Then _
                             .Destination_Unit_Type.Value = ControlContext.Model_Type.Value
                             OutStreamSet = 1
