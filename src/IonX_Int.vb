@@ -96,8 +96,8 @@ Partial Public Class IonX_Int
         Dim OutStreamSet As Boolean
         Dim BlockPath As String
 
-        InStreamSet = 0
-        OutStreamSet = 0
+        InStreamSet = False
+        OutStreamSet = False
 
         BlockPath = ControlContext.GetPath
 
@@ -114,7 +114,7 @@ Partial Public Class IonX_Int
                         If .InputBlockPort.Parent.GetPath Like BlockPath Then
                             If Not .Source_Unit_Type.Value Like ControlContext.Model_Type.Value Then _
                             .Source_Unit_Type.Value = ControlContext.Model_Type.Value
-                            InStreamSet = 1
+                            InStreamSet = True
                         End If
 
                     End If
@@ -123,7 +123,7 @@ Partial Public Class IonX_Int
                         If .OutputBlockPort.Parent.GetPath Like BlockPath Then
                             If Not .Destination_Unit_Type.Value Like ControlContext.Model_Type.Value Then _
                             .Destination_Unit_Type.Value = ControlContext.Model_Type.Value
-                            OutStreamSet = 1
+                            OutStreamSet = True
                         End If
 
                     End If
