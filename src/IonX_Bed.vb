@@ -8,20 +8,20 @@ Public Class IonX_Bed
 
     Private Sub LoadValues()
 
-        Dim MStream As Object
+        Dim nVar As Object
 
         Try
             ' Each box's Tag names a property under this unit's path.
-            For Each lblLabel As TextBox In txtOption
-                MStream = Flowsheet.Resolve(ControlContext.GetPath & "." & lblLabel.Tag)
-                lblLabel.Text = MStream.Value
+            For Each tbox As TextBox In txtOption
+                nVar = Flowsheet.Resolve(ControlContext.GetPath & "." & tbox.Tag)
+                tbox.Text = nVar.Value
 
-                If lblLabel.Tag Like "Number_Layers" Then
-                    pbxBed.LNumLayers = MStream.Value
+                If tbox.Tag Like "Number_Layers" Then
+                    pbxBed.LNumLayers = nVar.Value
                 End If
             Next
 
-            MStream = Nothing
+            nVar = Nothing
 
         Catch
             ' One failure stops the rest of the boxes from loading.
@@ -135,16 +135,16 @@ Public Class IonX_Bed
     Private Sub txtOption_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtOption.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Dim Index As Short = txtOption.GetIndex(eventSender)
-        Dim MStream As Object
+        Dim nVar As Object
         On Error GoTo err_Renamed
         Cursor = Cursors.WaitCursor
 
         With txtOption.Item(Index)
-            MStream = Flowsheet.Resolve(ControlContext.GetPath & "." & .Tag)
+            nVar = Flowsheet.Resolve(ControlContext.GetPath & "." & .Tag)
 
             Select Case KeyAscii
                 Case System.Windows.Forms.Keys.Escape
-                    .Text = MStream.Value
+                    .Text = nVar.Value
                     KeyAscii = 0
                 Case System.Windows.Forms.Keys.Enter
                     Select Case Index
@@ -156,13 +156,13 @@ Public Class IonX_Bed
                                 If CShort(.Text) >= 1 Then
                                     ' Nothing is rebuilt when the entered count equals the stored
                                     ' one.
-                                    If MStream.Value <> CShort(.Text) Then
+                                    If nVar.Value <> CShort(.Text) Then
                                         ' The redraw timer is held off while the stored count, the
                                         ' layer table and the picture change, and turned back on
                                         ' afterwards.
                                         pbxBed.UpdateTimer.Enabled = False
 
-                                        MStream.Value = CShort(.Text)
+                                        nVar.Value = CShort(.Text)
 
                                         pbxBed.LNumLayers = CShort(.Text)
                                         grdLayer.BuildTable(pbxBed.LNumLayers)
@@ -172,17 +172,17 @@ Public Class IonX_Bed
                                     End If
                                 Else
                                     MsgBox("You must have 1 or more layers in the bed", MsgBoxStyle.Exclamation, ControlContext.TypeName)
-                                    .Text = MStream.Value
+                                    .Text = nVar.Value
                                 End If
                             Else
                                 MsgBox("The value you have entered is not numeric", MsgBoxStyle.Exclamation, ControlContext.TypeName)
-                                .Text = MStream.Value
+                                .Text = nVar.Value
                             End If
                     End Select
                     KeyAscii = 0
             End Select
 
-            MStream = Nothing
+            nVar = Nothing
         End With
 
         Cursor = Cursors.Default
