@@ -205,7 +205,7 @@ EventExitSub:
         Dim Index As Short = txtOption.GetIndex(eventSender)
         ' Losing focus replays an Enter key, so leaving the box commits or rejects the entry
         ' exactly as pressing Enter would.
-        txtOption_KeyPress(txtOption.Item(Index), New System.Windows.Forms.KeyPressEventArgs(ChrW(13)))
+        txtOption_KeyPress(txtOption.Item(Index), New System.Windows.Forms.KeyPressEventArgs(ChrW(System.Windows.Forms.Keys.Enter)))
     End Sub
 
     Private Sub IonX_Bed_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
