@@ -369,7 +369,7 @@ EventExitSub:
 		Dim Index As Short = txtOption.GetIndex(eventSender)
 		' Leaving the box replays an Enter key, so tabbing or clicking away commits or rejects the
 		' layer count the same way Enter does.
-		Call txtOption_KeyPress(txtOption.Item(Index), New System.Windows.Forms.KeyPressEventArgs(Chr(CInt(System.Windows.Forms.Keys.Enter))))
+		Call txtOption_KeyPress(txtOption.Item(Index), New System.Windows.Forms.KeyPressEventArgs(Chr(System.Windows.Forms.Keys.Enter)))
 	End Sub
 	
 	Private Sub Liq_Bed_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
