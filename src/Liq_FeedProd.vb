@@ -45,15 +45,15 @@ Imports ADSIM
         Try
 
             'Get this object's parent object's path
-            Dim Ports As Object
+            Dim ModelType As Object
             ' The Tag holds the variable name, giving a path of the form block path plus
             ' ".Model_Type".
-            Ports = Flowsheet.Resolve(ControlContext.GetPath & "." & cboModelType.Tag)
+            ModelType = Flowsheet.Resolve(ControlContext.GetPath & "." & cboModelType.Tag)
 
             'load all valid values into the cboModelType combo box
-            ADSIMShared.General.LoadValidValues(cboModelType, Ports)
+            ADSIMShared.General.LoadValidValues(cboModelType, ModelType)
 
-            Ports = Nothing
+            ModelType = Nothing
 
             With cboReporting
                 .Items.Clear()
