@@ -53,11 +53,11 @@ Public Class IonX_Valve
         Try
             Dim strPathID As String
             Dim Stream
-            Dim bDone As Object
-            Dim bOutFlgdDone As Boolean
+            Dim bInletDone As Object
+            Dim bOutletDone As Boolean
 
-            bDone = False
-            bOutFlgdDone = False
+            bInletDone = False
+            bOutletDone = False
             strPathID = ControlContext.GetPath()
 
             For Each Stream In Flowsheet.Streams
@@ -70,7 +70,7 @@ Public Class IonX_Valve
                             If Not (Stream.Source_Unit_Type.Value Like ControlContext.Model_Type.Value) Then
                                 Stream.Source_Unit_Type.Value = ControlContext.Model_Type.Value
                             End If
-                            bOutFlgdDone = True
+                            bOutletDone = True
                         End If
                     End If
                     If Stream.OutputConnected Then
@@ -78,12 +78,12 @@ Public Class IonX_Valve
                             If Not (Stream.Destination_Unit_Type.Value Like ControlContext.Model_Type.Value) Then
                                 Stream.Destination_Unit_Type.Value = ControlContext.Model_Type.Value
                             End If
-                            bDone = True
+                            bInletDone = True
                         End If
                     End If
                     ' Stops once one stream leaving this unit and one entering it have been
                     ' handled; further streams on either side are not visited.
-                    If bDone And bOutFlgdDone Then Exit For
+                    If bInletDone And bOutletDone Then Exit For
                 End If
             Next
         Catch
