@@ -85,7 +85,6 @@ ErrorHandler:
 Private Sub UpdateStreams()
 
 Dim obj As Object
-Dim c As Object
 Dim ControlName As String
 Dim GotSource As Boolean
 Dim GotDestination As Boolean
@@ -97,25 +96,24 @@ GotSource = False
 GotDestination = False
 
 For Each obj In ControlContext.Application.Simulation.Flowsheet.Streams
-    c = obj
-	If c.TypeName Like "liq_Material_Connection" Then
+	If obj.TypeName Like "liq_Material_Connection" Then
 		' Only the first matching inlet and the first matching outlet get the unit's model type,
 		' and the scan stops once both are set.
-		If c.InputConnected And Not GotSource Then
+		If obj.InputConnected And Not GotSource Then
 			' Option Compare Text makes these Like tests case-insensitive.
-			If c.InputBlockPort.Parent.GetPath Like ControlName Then
+			If obj.InputBlockPort.Parent.GetPath Like ControlName Then
 				' Writes only when the value differs, so an unchanged stream is left untouched.
-				If Not c.Source_Unit_Type.Value Like ControlContext.Model_Type.Value Then
-					c.Source_Unit_Type.Value = ControlContext.Model_Type.Value
+				If Not obj.Source_Unit_Type.Value Like ControlContext.Model_Type.Value Then
+					obj.Source_Unit_Type.Value = ControlContext.Model_Type.Value
 				End If
 				GotSource = True
 			End If
 		End If
 		
-		If c.OutputConnected And Not GotDestination Then
-			If c.OutputBlockPort.Parent.GetPath Like ControlName Then
-				If Not c.Destination_Unit_Type.Value Like ControlContext.Model_Type.Value Then
-					c.Destination_Unit_Type.Value = ControlContext.Model_Type.Value
+		If obj.OutputConnected And Not GotDestination Then
+			If obj.OutputBlockPort.Parent.GetPath Like ControlName Then
+				If Not obj.Destination_Unit_Type.Value Like ControlContext.Model_Type.Value Then
+					obj.Destination_Unit_Type.Value = ControlContext.Model_Type.Value
 				End If
 				GotDestination = True
 			End If
