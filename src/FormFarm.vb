@@ -243,8 +243,8 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
         ' This row is indexed by lNumForms, so it always stays the last row even when the count
         ' changes.
-        sFormNames(CInt(lNumForms), 1) = "Gas_Valve" ' ** 2.0 ****
-        sFormNames(CInt(lNumForms), 2) = "gas_valve" ' ** 2.0 ****
+        sFormNames(lNumForms, 1) = "Gas_Valve" ' ** 2.0 ****
+        sFormNames(lNumForms, 2) = "gas_valve" ' ** 2.0 ****
     End Sub
     Private Sub UserControl_Show()
 
