@@ -253,13 +253,11 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
         ' VisibleChanged call it, and the flag is only set at the end.
         If bUserControl_Show_Done Or ControlContext Is Nothing Then Exit Sub
 
-        Dim Value As String
         Dim oObje As Object
 
         Dim lhWnd As Integer = General.GetOCXWhWnd(Me.Handle.ToInt32)
         Application.DoEvents()
 
-        Value = ""
         bMatched = False
         sMatched = ""
 
