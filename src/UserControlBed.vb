@@ -138,7 +138,7 @@ Public Class UserControlBed
 
                 bLast = CShort(I)
                 ' Ripristino la riga nell'oggetto toolTip 
-                Dim sNewTooltip As String = "Layer " & CStr(_lNumLayers - I + 1) & " - " & ControlContext.Layer_Description(CInt(_lNumLayers - I + 1)).Value
+                Dim sNewTooltip As String = "Layer " & CStr(_lNumLayers - I + 1) & " - " & ControlContext.Layer_Description(_lNumLayers - I + 1).Value
 
                 If [String].Compare(toolTip.GetToolTip(pbxBed), sNewTooltip) <> 0 Then
                     toolTip.SetToolTip(pbxBed, sNewTooltip)
