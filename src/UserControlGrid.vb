@@ -186,7 +186,6 @@ Public Class UserControlGrid
     Private Sub ultraGridMain_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ultraGridMain.KeyDown
         ' Only the Description column, index 1, gets this custom key handling.
         If ultraGridMain.ActiveCell IsNot Nothing AndAlso ultraGridMain.ActiveCell.Column.Index = 1 Then
-            Dim cell As Infragistics.Win.UltraWinGrid.UltraGridCell = ultraGridMain.ActiveCell
             If ultraGridMain.ActiveCell.IsInEditMode Then
                 If (e.KeyCode = Keys.Escape) Then
                     _saveChange = False
