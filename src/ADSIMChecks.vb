@@ -273,12 +273,12 @@ eHandler:
                         With VarInfo(k)
                             ' Each saved name is resolved below the current block's path, so names
                             ' are relative to the block being loaded.
-                            Dim var As Object = oContext.Application.Simulation.Flowsheet.Resolve(CStr(sPath & "." & Trim(.Name)))
+                            Dim var As Object = oContext.Application.Simulation.Flowsheet.Resolve(sPath & "." & Trim(.Name))
                             If Not .IsParameter Then
                                 ' Values are compared and written in the saved units. Only values
                                 ' that differ are written and logged.
-                                If var.Value(Trim(.UOM)) <> CDbl(.NumericValue) Then
-                                    var.Value(Trim(.UOM)) = CDbl(.NumericValue)
+                                If var.Value(Trim(.UOM)) <> .NumericValue Then
+                                    var.Value(Trim(.UOM)) = .NumericValue
                                     oContext.Application.Msg("Resolved modified variable " & Trim(.Name) & " is: " & var.GetPath & " / Value: " & .NumericValue & " " & Trim(.UOM))
                                 End If
                             Else
