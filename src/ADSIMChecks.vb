@@ -168,8 +168,8 @@ eHandler:
                     ' Trim removes the padding of the 75-character field. The current application
                     ' name is the pattern, compared without case.
                     If Not (Trim(strName.Value) Like oContext.Application.Name) Then
-                        MsgBox("The Saved information was created" & Chr(13) & Chr(10) & _
-                                "by a different application." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                        MsgBox("The Saved information was created" & vbCrLf & _
+                                "by a different application." & vbCrLf & vbCrLf & _
                                 "Open terminated!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, strTitle)
                         FileClose(i)
                         Exit Function
@@ -182,8 +182,8 @@ eHandler:
                     ' Only a saved version matching "10.0-1" is rejected. Every other version
                     ' string is accepted and loaded.
                     If Trim(strName.Value) Like "10.0-1" Then
-                        MsgBox("The Saved information was created by a" & Chr(13) & Chr(10) & _
-                                "different version of the application." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                        MsgBox("The Saved information was created by a" & vbCrLf & _
+                                "different version of the application." & vbCrLf & vbCrLf & _
                                 "Open terminated!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, strTitle)
                         FileClose(i)
                         Exit Function
@@ -197,8 +197,8 @@ eHandler:
                     ' without case under Option Compare Text. A blank saved phase gives the
                     ' pattern "**", which accepts any phase.
                     If Not (strPhase Like "*" & Trim(strAppName.Value) & "*") Then
-                        MsgBox("The Saved information was created by a" & Chr(13) & Chr(10) & _
-                                Trim(strAppName.Value) & " phase system." & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
+                        MsgBox("The Saved information was created by a" & vbCrLf & _
+                                Trim(strAppName.Value) & " phase system." & vbCrLf & vbCrLf & _
                                 "Open terminated!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, strTitle)
                         FileClose(i)
                         Exit Function
@@ -231,12 +231,12 @@ eHandler:
                         If bFound = False Then
                             sDumStr = ""
                             For j = 1 To n
-                                sDumStr = sDumStr & " - " & Trim(strComps(j)) & (Chr(13) & Chr(10))
+                                sDumStr = sDumStr & " - " & Trim(strComps(j)) & vbCrLf
                             Next
-                            MsgBox("The current component list does" & Chr(13) & Chr(10) & _
-                            "not contain: " & strComps(k) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & _
-                            "It must contain the following components:" & Chr(13) & Chr(10) & _
-                            sDumStr & Chr(13) & Chr(10) & "Open terminated!", _
+                            MsgBox("The current component list does" & vbCrLf & _
+                            "not contain: " & strComps(k) & vbCrLf & vbCrLf & _
+                            "It must contain the following components:" & vbCrLf & _
+                            sDumStr & vbCrLf & "Open terminated!", _
                             MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, strTitle)
                             FileClose(i)
                             Exit Function
