@@ -133,7 +133,7 @@ eHandler:
 
             Dim strName As _
                 New VB6.FixedLengthString(75)
-            Dim strAppName As _
+            Dim strAppPhase As _
                 New VB6.FixedLengthString(10)
 
             Dim VarInfo() As VarInfo
@@ -192,18 +192,18 @@ eHandler:
                     End If
 
                     'Make sure that the application phase is compatible
-                    FileGet(i, strAppName.Value)
+                    FileGet(i, strAppPhase.Value)
                     ' The saved phase only has to appear somewhere inside strPhase, compared
                     ' without case under Option Compare Text. A blank saved phase gives the
                     ' pattern "**", which accepts any phase.
-                    If Not (strPhase Like "*" & Trim(strAppName.Value) & "*") Then
+                    If Not (strPhase Like "*" & Trim(strAppPhase.Value) & "*") Then
                         MsgBox("The Saved information was created by a" & vbCrLf & _
-                                Trim(strAppName.Value) & " phase system." & vbCrLf & vbCrLf & _
+                                Trim(strAppPhase.Value) & " phase system." & vbCrLf & vbCrLf & _
                                 "Open terminated!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, strTitle)
                         FileClose(i)
                         Exit Function
                     Else
-                        oContext.Application.Msg("Phase: " & Trim(strAppName.Value))
+                        oContext.Application.Msg("Phase: " & Trim(strAppPhase.Value))
                     End If
 
                     'Get the number of components
