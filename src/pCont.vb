@@ -259,13 +259,13 @@ Partial Public Class pCont
 		Dim objOptPar As Object
 		
 		Select Case KeyAscii
-			Case 27 'Esc Key
+			Case System.Windows.Forms.Keys.Escape 'Esc Key
                 objOptPar = Flowsheet.Resolve(ControlContext.GetPath & "." & txtOption(Index).Tag)
                 txtOption(Index).Text = objOptPar.Value(objOptPar.Units)
 				objOptPar = Nothing
 				KeyAscii = 0
 				
-			Case 13 'Enter Key
+			Case System.Windows.Forms.Keys.Enter 'Enter Key
                 objOptPar = Flowsheet.Resolve(ControlContext.GetPath & "." & txtOption(Index).Tag)
                 If IsNumeric(txtOption(Index).Text) Then
                     uom = objOptPar.Units
@@ -299,7 +299,7 @@ Partial Public Class pCont
 
         ' Leaving an edited box runs the Enter path, so every edit is committed, or reverted with a
         ' message, even without pressing Enter. An unedited box keeps the value behind its rounded text.
-        If txtOption(Index).Modified Then txtOption_KeyPress(txtOption(Index), New System.Windows.Forms.KeyPressEventArgs(Chr(13)))
+        If txtOption(Index).Modified Then txtOption_KeyPress(txtOption(Index), New System.Windows.Forms.KeyPressEventArgs(ChrW(Keys.Enter)))
     End Sub
 
     Private Sub pCont_Resize(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
