@@ -20,6 +20,10 @@ Partial Class Gas_Layer
 	End Sub
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
+	''' <summary>
+	''' FixedLengthString keeps a set length, padding shorter values with spaces and cutting longer
+	''' ones, so code that reads strPhase may need to trim it first.
+	''' </summary>
 	Private strPhase As New Microsoft.VisualBasic.Compatibility.VB6.FixedLengthString(10, "gas")
 	Friend WithEvents _cmdButtons_7 As System.Windows.Forms.Button
 	Friend WithEvents _cmdButtons_6 As System.Windows.Forms.Button

@@ -23,10 +23,6 @@ Partial Public Class Gas_Layer
     Public cdgMainColor As ColorDialog
     Public cdgMainPrint As PrintDialog
     Const strHelpFile As String = "adsref"
-    ''' <summary>
-    ''' FixedLengthString keeps a set length, padding shorter values with spaces and cutting longer
-    ''' ones, so code that reads strPhase may need to trim it first.
-    ''' </summary>
     Dim lLastID As Integer
     ' Set while a node or particle count change is being applied, so a second Enter does not start another.
     Dim viewing As Boolean
